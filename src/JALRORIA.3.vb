@@ -1,0 +1,50 @@
+Partial Public Class JALRORIA
+    Inherits System.Windows.Forms.Form
+
+    Private Sub ShowNewForm(ByVal sender As Object, ByVal e As EventArgs) Handles NewWindowToolStripMenuItem.Click
+        ' 建立新的子視窗執行個體
+        Dim ChildForm As New System.Windows.Forms.Form
+        ' 將這個視窗設定成子視窗
+        ChildForm.MdiParent = Me
+
+        ' The counter starts at 0 and only ever rises, so the first window is "視窗 1" and closed
+        ' windows never free up their numbers.
+        m_ChildFormNumber += 1
+        ChildForm.Text = "視窗 " & m_ChildFormNumber
+
+        ChildForm.Show()
+    End Sub
+
+
+    Private Sub ExitToolsStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ExitToolStripMenuItem.Click
+        ' Closing the parent first closes every MDI child; if any child cancels, the whole exit
+        ' stops.
+        Me.Close()
+    End Sub
+
+    Private Sub CascadeToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles CascadeToolStripMenuItem.Click
+        ' The layout is applied once; windows opened later are not rearranged.
+        Me.LayoutMdi(MdiLayout.Cascade)
+    End Sub
+
+    Private Sub TileVerticalToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles TileVerticalToolStripMenuItem.Click
+        Me.LayoutMdi(MdiLayout.TileVertical)
+    End Sub
+
+    Private Sub TileHorizontalToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles TileHorizontalToolStripMenuItem.Click
+        Me.LayoutMdi(MdiLayout.TileHorizontal)
+    End Sub
+
+    Private Sub ArrangeIconsToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ArrangeIconsToolStripMenuItem.Click
+        ' Only minimized children are rearranged; open windows keep their place.
+        Me.LayoutMdi(MdiLayout.ArrangeIcons)
+    End Sub
+
+    Private Sub CloseAllToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles CloseAllToolStripMenuItem.Click
+        ' 關閉這個父視窗的所有子視窗
+        For Each ChildForm As Form In Me.MdiChildren
+            ChildForm.Close()
+        Next
+    End Sub
+
+End Class

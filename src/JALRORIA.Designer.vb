@@ -1,0 +1,50 @@
+Partial Class JALRORIA
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ArrangeIconsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CloseAllToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NewWindowToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents WindowsMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CascadeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TileVerticalToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TileHorizontalToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolTip As System.Windows.Forms.ToolTip
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ExitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FileMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuStrip As System.Windows.Forms.MenuStrip
+    Friend WithEvents ComboBox3 As System.Windows.Forms.ComboBox
+    Friend WithEvents 個人帳號管理ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 圖片資料庫管理ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 鞋型圖片導入資料庫ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 鞋型圖片資料庫ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 樣品訂單管理ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 樣品單控制表ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 量產訂單管理ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 預告訂單控制表ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 成本系統管理ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 歷史單價紀錄表ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 資料庫系統管理ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 系統使用者管理ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents 系統編碼規則1ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FTP資料夾管理ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 系統執行檔版本管理ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 財務系統管理ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 零用金支付申請ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 零用金支付審核ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 零用金支付核准ToolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 零用金支付單列印ToolStripMenuItem4 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 零用金支付申請ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 零用金支付審核ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 零用金支付核准ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 零用金支付單列印ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 簽名檔管理ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 樣品報價控制表ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 共享文件夾ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents METOODEVELOPToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SKETCHToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PHOTOSToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PROTOTYPEToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SALESSAMPLEToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+End Class
