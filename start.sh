@@ -1,8 +1,18 @@
 #!/usr/bin/env bash
-# Builds and starts JALRORIA under Mono (under xvfb-run where there is no display).
+# Builds JALRORIA and the SQL Server stand-in, starts the stand-in on a free port over the database
+# db/jalroria.db (made from db/schema.sql the first time), points the program's connection string
+# at it, and starts the program under Mono (under xvfb-run where there is no display).
 set -u
 cd "$(dirname "$0")"
+dotnet build stubs/SqlServer -nologo -v q || exit 1
 dotnet build src -nologo -v q || exit 1
+log=$(mktemp)
+mono stubs/SqlServer/bin/Debug/net48/SqlServer.exe 0 db/jalroria.db db/schema.sql > "$log" 2>&1 &
+server=$!
+trap 'kill $server 2>/dev/null; rm -f "$log"' EXIT
+for _ in $(seq 100); do grep -q listening "$log" && break; sleep 0.1; done
+port=$(grep -o ',[0-9]*' "$log" | tr -d ,)
+exe=src/bin/Debug/net48/JALRORIA.exe
+sed -i "s/Data Source=127\.0\.0\.1,[0-9]*/Data Source=127.0.0.1,$port/" "$exe.config"
 export MONO_IOMAP=all
-if [ -z "${DISPLAY:-}" ]; then exec xvfb-run -a -s "-screen 0 1280x1024x24" mono src/bin/Debug/net48/JALRORIA.exe; fi
-exec mono src/bin/Debug/net48/JALRORIA.exe
+if [ -z "${DISPLAY:-}" ]; then xvfb-run -a -s "-screen 0 1280x1024x24" mono "$exe"; else mono "$exe"; fi

@@ -1,17 +1,24 @@
 #!/usr/bin/env bash
-# Builds the program, its stand-ins and the tests, then runs the tests under Mono and Xvfb.
+# Builds the program, its stand-ins and the tests, starts the SQL Server stand-in on a free port with
+# a new database from db/schema.sql, then runs the tests under Mono and Xvfb.
 set -u
 cd "$(dirname "$0")/.."
+dotnet build stubs/SqlServer -nologo -v q || exit 1
 dotnet build tests/JALRORIA.Tests -nologo -v q || exit 1
+work=$(mktemp -d)
+mono stubs/SqlServer/bin/Debug/net48/SqlServer.exe 0 "$work/jalroria.db" db/schema.sql > "$work/sql.log" 2>&1 &
+server=$!
+trap 'kill $server 2>/dev/null; rm -rf "$work"' EXIT
+for _ in $(seq 100); do grep -q listening "$work/sql.log" && break; sleep 0.1; done
+export JALRORIA_SQL_PORT=$(grep -o ',[0-9]*' "$work/sql.log" | tr -d ,)
+[ -n "$JALRORIA_SQL_PORT" ] || { cat "$work/sql.log"; echo "0 passed, 1 failed"; exit 1; }
+export MONO_IOMAP=all
 runner=$(ls -d ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48)/xunit.console.exe
 out=tests/JALRORIA.Tests/bin/Debug/net48
 xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" "$out/JALRORIA.Tests.dll" -noshadow -xml "$out/results.xml"; rc=$?
 if [ -f "$out/results.xml" ]; then
-  total=$(grep -o 'total="[0-9]*"' "$out/results.xml" | head -1 | grep -o '[0-9]*')
-  failed=$(grep -o 'failed="[0-9]*"' "$out/results.xml" | head -1 | grep -o '[0-9]*')
-  errors=$(grep -o 'errors="[0-9]*"' "$out/results.xml" | head -1 | grep -o '[0-9]*')
-  skipped=$(grep -o 'skipped="[0-9]*"' "$out/results.xml" | head -1 | grep -o '[0-9]*')
-  echo "$((total - failed - skipped)) passed, $((failed + errors)) failed"
+  count() { grep -o "$1=\"[0-9]*\"" "$out/results.xml" | head -1 | grep -o '[0-9]*'; }
+  echo "$(( $(count total) - $(count failed) - $(count skipped) )) passed, $(( $(count failed) + $(count errors) )) failed"
 else
   echo "0 passed, 1 failed"; rc=1
 fi

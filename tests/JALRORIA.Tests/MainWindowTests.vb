@@ -15,4 +15,18 @@ Public Class MainWindowTests
             Assert.Empty(main.MdiChildren)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub SharedProgressStepsOverTheMainWindowBarAndStopsAtItsEnd()
+        全域變數.最終數 = 0
+        全域變數.資料數 = 6
+        For i = 1 To 5
+            全域變數.MyModule1.進度條()
+        Next
+        Dim bar = Global.JALRORIA.My.MyProject.Forms.JALRORIA.ToolStripProgressBar1
+        Assert.Equal(8335, bar.Value)
+        全域變數.MyModule1.進度條()
+        Assert.Equal(10000, bar.Value)
+        Assert.Equal(bar.Maximum, bar.Value)
+    End Sub
 End Class
