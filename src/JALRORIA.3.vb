@@ -47,4 +47,8 @@ Partial Public Class JALRORIA
         Next
     End Sub
 
+    Private Sub 量產出貨明細表ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 量產出貨明細表ToolStripMenuItem.Click
+        量產出貨明細表.Show()
+    End Sub
+
 End Class

@@ -222,7 +222,6 @@ Partial Class JALRORIA
         Me.MenuStrip = New System.Windows.Forms.MenuStrip()
         Me.MenuStrip.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FileMenu, Me.樣品訂單管理ToolStripMenuItem, Me.量產訂單管理ToolStripMenuItem, Me.成本系統管理ToolStripMenuItem, Me.財務系統管理ToolStripMenuItem, Me.採購系統管理ToolStripMenuItem, Me.製鞋技術資料管理ToolStripMenuItem, Me.品保系統管理ToolStripMenuItem, Me.人事系統管理ToolStripMenuItem, Me.圖片資料庫管理ToolStripMenuItem, Me.共享文件夾ToolStripMenuItem, Me.資料庫系統管理ToolStripMenuItem, Me.WindowsMenu})
         Me.MenuStrip.MdiWindowListItem = Me.WindowsMenu
-        Me.MenuStrip.LayoutStyle = System.Windows.Forms.ToolStripLayoutStyle.Flow
         Me.ToolStripStatusLabel1 = New System.Windows.Forms.ToolStripStatusLabel()
         Me.ToolStripStatusLabel2 = New System.Windows.Forms.ToolStripStatusLabel()
         Me.ToolStripProgressBar1 = New System.Windows.Forms.ToolStripProgressBar()
@@ -241,7 +240,7 @@ Partial Class JALRORIA
         Me.Controls.Add(Me.Button1)
         Me.Controls.Add(Me.StatusStrip1)
         Me.Controls.Add(Me.MenuStrip)
-        Me.ClientSize = New System.Drawing.Size(1024, 700)
+        Me.ClientSize = New System.Drawing.Size(1500, 900)
         Me.Text = "JALRORIA"
         Me.WindowState = System.Windows.Forms.FormWindowState.Maximized
     End Sub

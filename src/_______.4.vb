@@ -155,7 +155,6 @@ Partial Public Class 量產訂單明細表
     Private 新流水號3 As String
 
 #Region "   --   滑動功能用   --"
-    Private m_Lefty As Integer
     Private m_MousePosX As Integer
     Private m_MousePosY As Integer
     Private m_DeltaX As Integer

@@ -197,7 +197,7 @@ Partial Public Class 量產訂單明細表
     ''' Prepares the next attachment number and opens the folder picker. Nothing is stored until
     ''' Button9.
     ''' </summary>
-    Private Sub Button6_Click(sender As Object, e As EventArgs)
+    Private Sub Button6_Click(sender As Object, e As EventArgs) Handles Button6.Click
 
         If conn.State = ConnectionState.Closed Then
             conn.ConnectionString = ConString
@@ -241,17 +241,17 @@ Partial Public Class 量產訂單明細表
 
     End Sub
 
-    Private Sub Button7_Click(sender As Object, e As EventArgs)
+    Private Sub Button7_Click(sender As Object, e As EventArgs) Handles Button7.Click
         GroupBox1.Visible = False
     End Sub
 
-    Private Sub Button14_Click(sender As Object, e As EventArgs)
+    Private Sub Button14_Click(sender As Object, e As EventArgs) Handles Button14.Click
         If FolderBrowserDialog1.ShowDialog() = DialogResult.OK Then
             WebBrowser2.Navigate(FolderBrowserDialog1.SelectedPath)
         End If
     End Sub
 
-    Private Sub TextBox4_DragEnter(sender As Object, e As DragEventArgs)
+    Private Sub TextBox4_DragEnter(sender As Object, e As DragEventArgs) Handles TextBox4.DragEnter
 
         If e.Data.GetDataPresent(DataFormats.FileDrop) Then
 
@@ -310,7 +310,7 @@ Partial Public Class 量產訂單明細表
 
     End Sub
 
-    Private Sub TextBox4_DragDrop(sender As Object, e As DragEventArgs)
+    Private Sub TextBox4_DragDrop(sender As Object, e As DragEventArgs) Handles TextBox4.DragDrop
         Dim arrfiles As Array
 
         arrfiles = e.Data.GetData(DataFormats.FileDrop)
@@ -321,7 +321,7 @@ Partial Public Class 量產訂單明細表
 
     End Sub
 
-    Private Sub Button9_Click(sender As Object, e As EventArgs)
+    Private Sub Button9_Click(sender As Object, e As EventArgs) Handles Button9.Click
         ' Both the attachment number and a file name are required before the insert.
         If TextBox3.Text = "" Or TextBox4.Text = "" Then
             MsgBox("請注意圖片檔案已準備完畢")
@@ -402,7 +402,7 @@ Partial Public Class 量產訂單明細表
 
     End Sub
 
-    Private Sub PictureBox1_MouseUp(sender As Object, e As MouseEventArgs)
+    Private Sub PictureBox1_MouseUp(sender As Object, e As MouseEventArgs) Handles PictureBox1.MouseUp
         ' Pan offset is the distance from press to release. For example, a press at X=100 and
         ' release at X=140 gives m_DeltaX = -40, so m_Leftx grows by 40.
         m_DeltaX = m_MousePosX - e.X
@@ -412,7 +412,7 @@ Partial Public Class 量產訂單明細表
         Picturemove(sender, e)
         Cursor = System.Windows.Forms.Cursors.Arrow
     End Sub
-    Private Sub PictureBox1_MouseDown(sender As Object, e As MouseEventArgs)
+    Private Sub PictureBox1_MouseDown(sender As Object, e As MouseEventArgs) Handles PictureBox1.MouseDown
         Cursor = System.Windows.Forms.Cursors.Hand
         m_MousePosX = e.X
         m_MousePosY = e.Y
@@ -437,7 +437,7 @@ Partial Public Class 量產訂單明細表
         g.Dispose()
     End Sub
 
-    Private Sub Button20_Click(sender As Object, e As EventArgs)
+    Private Sub Button20_Click(sender As Object, e As EventArgs) Handles Button20.Click
         ' Each click draws a copy 1% larger than the image's own size. Because it always starts
         ' from the unchanged Image, repeated clicks do not compound. Refresh discards the drawing.
         Dim gh As Drawing.Image
@@ -449,11 +449,11 @@ Partial Public Class 量產訂單明細表
         g.DrawImage(gh, New Rectangle(0, 0, CInt(gh.Width * 1.01), CInt(gh.Height * 1.01)))
     End Sub
 
-    Private Sub Button11_Click(sender As Object, e As EventArgs)
+    Private Sub Button11_Click(sender As Object, e As EventArgs) Handles Button11.Click
         PictureBox2.Refresh()
     End Sub
 
-    Private Sub Button25_Click(sender As Object, e As EventArgs)
+    Private Sub Button25_Click(sender As Object, e As EventArgs) Handles Button25.Click
         ' RotateFlip changes the Image in place without the PictureBox noticing, so Refresh is
         ' needed to repaint it.
         PictureBox2.Image.RotateFlip(RotateFlipType.Rotate90FlipNone) '此處為旋轉90度
@@ -461,26 +461,26 @@ Partial Public Class 量產訂單明細表
         PictureBox2.SizeMode = PictureBoxSizeMode.Zoom
     End Sub
 
-    Private Sub Button24_Click(sender As Object, e As EventArgs)
+    Private Sub Button24_Click(sender As Object, e As EventArgs) Handles Button24.Click
         PictureBox2.Image.RotateFlip(RotateFlipType.Rotate270FlipNone)
         PictureBox2.Refresh()
         PictureBox2.SizeMode = PictureBoxSizeMode.Zoom
     End Sub
 
-    Private Sub Button23_Click(sender As Object, e As EventArgs)
+    Private Sub Button23_Click(sender As Object, e As EventArgs) Handles Button23.Click
         PictureBox2.Image.RotateFlip(RotateFlipType.RotateNoneFlipX)
         PictureBox2.Refresh()
         PictureBox2.SizeMode = PictureBoxSizeMode.Zoom
     End Sub
 
-    Private Sub Button21_Click(sender As Object, e As EventArgs)
+    Private Sub Button21_Click(sender As Object, e As EventArgs) Handles Button21.Click
         ' Rotating 180° and flipping on X gives the same result as a vertical flip.
         PictureBox2.Image.RotateFlip(RotateFlipType.Rotate180FlipX)
         PictureBox2.Refresh()
         PictureBox2.SizeMode = PictureBoxSizeMode.Zoom
     End Sub
 
-    Private Sub Button26_Click(sender As Object, e As EventArgs)
+    Private Sub Button26_Click(sender As Object, e As EventArgs) Handles Button26.Click
 
 
         Dim k As Integer

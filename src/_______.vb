@@ -170,6 +170,23 @@ Public Class 量產出貨明細表
     End Sub
 
     Private Sub ComboBox6下拉表單資料載入()
+        conn1.Close()
+        If conn1.State = 0 Then
+            conn1.ConnectionString = SQL_Module.ConString
+            conn1.Open()
+        End If
+
+        SQL_Module.SQL1 = "SELECT 訂單種類 FROM 訂單控制表 GROUP BY 訂單種類 ORDER BY 訂單種類"
+        cmd1.CommandText = SQL_Module.SQL1
+        cmd1.Connection = conn1
+        dr1 = cmd1.ExecuteReader()
+        ComboBox6.Items.Clear()
+
+        While dr1.Read()
+            ComboBox6.Items.Add(dr1.Item("訂單種類"))
+        End While
+
+        conn1.Close()
     End Sub
 
     ''' <summary>

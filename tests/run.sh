@@ -15,7 +15,8 @@ export JALRORIA_SQL_PORT=$(grep -o ',[0-9]*' "$work/sql.log" | tr -d ,)
 export MONO_IOMAP=all
 runner=$(ls -d ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48)/xunit.console.exe
 out=tests/JALRORIA.Tests/bin/Debug/net48
-xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" "$out/JALRORIA.Tests.dll" -noshadow -xml "$out/results.xml"; rc=$?
+rm -f "$out/results.xml"
+xvfb-run -a -s "-screen 0 1600x1000x24" mono "$runner" "$out/JALRORIA.Tests.dll" -noshadow -noappdomain -xml "$out/results.xml"; rc=$?
 if [ -f "$out/results.xml" ]; then
   count() { grep -o "$1=\"[0-9]*\"" "$out/results.xml" | head -1 | grep -o '[0-9]*'; }
   echo "$(( $(count total) - $(count failed) - $(count skipped) )) passed, $(( $(count failed) + $(count errors) )) failed"

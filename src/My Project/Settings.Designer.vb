@@ -28,6 +28,14 @@ Namespace My
         End Property
 
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),
+         Global.System.Configuration.DefaultSettingValueAttribute("127.0.0.1/attachments")>
+        Public ReadOnly Property FTP位置() As String
+            Get
+                Return CType(Me("FTP位置"), String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),
          Global.System.Configuration.DefaultSettingValueAttribute("jalroria")>
         Public ReadOnly Property FTP帳號() As String
             Get
