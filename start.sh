@@ -15,4 +15,4 @@ port=$(grep -o ',[0-9]*' "$log" | tr -d ,)
 exe=src/bin/Debug/net48/JALRORIA.exe
 sed -i "s/Data Source=127\.0\.0\.1,[0-9]*/Data Source=127.0.0.1,$port/" "$exe.config"
 export MONO_IOMAP=all
-if [ -z "${DISPLAY:-}" ]; then xvfb-run -a -s "-screen 0 1600x1000x24" mono "$exe"; else mono "$exe"; fi
+if [ -z "${DISPLAY:-}" ]; then xvfb-run -a -s "-screen 0 1920x1080x24" mono "$exe"; else mono "$exe"; fi

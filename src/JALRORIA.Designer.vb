@@ -240,7 +240,7 @@ Partial Class JALRORIA
         Me.Controls.Add(Me.Button1)
         Me.Controls.Add(Me.StatusStrip1)
         Me.Controls.Add(Me.MenuStrip)
-        Me.ClientSize = New System.Drawing.Size(1500, 900)
+        Me.ClientSize = New System.Drawing.Size(1914, 1020)
         Me.Text = "JALRORIA"
         Me.WindowState = System.Windows.Forms.FormWindowState.Maximized
     End Sub

@@ -192,6 +192,13 @@ Public Class 量產出貨明細表
     ''' <summary>
     ''' The form opens inside the JALRORIA MDI parent, maximised.
     ''' </summary>
+    Public Sub New()
+        InitializeComponent()
+        ' Taken before the window exists as well as in Load: under Mono, setting it once the window
+        ' exists hangs while another MDI child is maximised.
+        Me.MdiParent = JALRORIA
+    End Sub
+
     Private Sub 量產出貨明細表_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.MdiParent = JALRORIA
         Me.WindowState = FormWindowState.Maximized

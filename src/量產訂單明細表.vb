@@ -25,8 +25,16 @@ Partial Public Class 量產訂單明細表
         Set_清單2()
     End Sub
 
-    ''' <summary>Fills the header controls from 訂單明細表抬頭; an empty date shows as a blank picker.</summary>
+    ''' <summary>
+    ''' Fills the header controls from 訂單明細表抬頭; an empty date shows as a blank picker. Each
+    ''' drop-down list offers the values its column holds.
+    ''' </summary>
     Private Sub Set_抬頭()
+        Set_下拉(ComboBox1, "Brand")
+        Set_下拉(ComboBox4, "ModeOfDelivery")
+        Set_下拉(ComboBox5, "DeliveryTerms")
+        Set_下拉(ComboBox6, "FromPort")
+        Set_下拉(ComboBox7, "ToPort")
         If conn.State = ConnectionState.Closed Then
             conn.ConnectionString = ConString
             conn.Open()
@@ -60,6 +68,23 @@ Partial Public Class 量產訂單明細表
         End If
         conn.Close()
         cmd.Parameters.Clear()
+    End Sub
+
+    Private Sub Set_下拉(combo As ComboBox, 欄位 As String)
+        If conn.State = ConnectionState.Closed Then
+            conn.ConnectionString = ConString
+            conn.Open()
+        End If
+        SQL1 = "SELECT [" & 欄位 & "] FROM 訂單明細表抬頭 WHERE [" & 欄位 & "] <> '' GROUP BY [" & 欄位 & "] ORDER BY [" & 欄位 & "]"
+        cmd.Connection = conn
+        cmd.CommandText = SQL1
+        cmd.Parameters.Clear()
+        dr = cmd.ExecuteReader
+        combo.Items.Clear()
+        While dr.Read
+            combo.Items.Add(dr(0))
+        End While
+        conn.Close()
     End Sub
 
     Private Sub Set_日期(picker As DateTimePicker, 日期 As String)

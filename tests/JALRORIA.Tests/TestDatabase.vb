@@ -2,13 +2,18 @@ Imports System.Data.SqlClient
 
 ''' <summary>
 ''' Points the program's connection string at the SQL Server stand-in that tests/run.sh started
-''' (its port in JALRORIA_SQL_PORT), and runs the SQL that a test needs to set up its data.
+''' (its port in JALRORIA_SQL_PORT) and the FTP settings at the FTP server it started (folder
+''' JALRORIA_FTP_ROOT, port JALRORIA_FTP_PORT), and runs the SQL that a test needs for its data.
 ''' </summary>
 Public Module TestDatabase
     Private ReadOnly ready As Boolean = Point()
 
     Private Function Point() As Boolean
         Global.JALRORIA.My.MySettings.Default("ConString") = "Data Source=127.0.0.1," & Environment.GetEnvironmentVariable("JALRORIA_SQL_PORT") & ";Initial Catalog=JALRORIA;User ID=sa;Password=sa"
+        全域變數.FTP實體位置 = Environment.GetEnvironmentVariable("JALRORIA_FTP_ROOT") & "/"
+        全域變數.FTP位置 = "127.0.0.1:" & Environment.GetEnvironmentVariable("JALRORIA_FTP_PORT") & "/attachments"
+        全域變數.FTP帳號 = "anonymous"
+        全域變數.FTP密碼 = ""
         Return True
     End Function
 
