@@ -15,5 +15,5 @@ CREATE TABLE 貨款匯入出款明細表 (貨款流水號 int, 資料流水號 i
 CREATE TABLE 季節清單 (SEASON nvarchar(20));
 CREATE TABLE 工廠控制表 (工廠 nvarchar(100));
 CREATE TABLE 驗貨報告圖庫 (驗貨報告編號 nvarchar(50), 驗貨報告 varbinary(max));
-CREATE TABLE 訂單價格利潤明細表 (利潤表流水號 int, 資料流水號 int, 訂單流水號 nvarchar(50), 客戶訂單號 nvarchar(50), 年份 nvarchar(10), 類型 nvarchar(50), 審核 nvarchar(10), Quantity float, Currency nvarchar(10), Exchange float, Price float, Discount_price float, Commercial_invoice float, Overage_invoice float, Selling_price float, HTS_code nvarchar(50), Remark1 nvarchar(max), Fty_price float, Mold_cost float, Collected_mold_cost float, Amortization_qty float, Profit float, Commission float, Remark2 nvarchar(max));
-CREATE TABLE 訂單價格利潤表暫存檔 (利潤表流水號 int, 資料流水號 int, 訂單流水號 nvarchar(50));
+CREATE TABLE 訂單價格利潤明細表 (利潤表流水號 nvarchar(20), 資料流水號 int, 訂單流水號 nvarchar(50), 客戶訂單號 nvarchar(50), 年份 nvarchar(10), 類型 nvarchar(50), 審核 nvarchar(10), Quantity float, Currency nvarchar(10), Exchange float, Price float, Discount_price float, Commercial_invoice float, Overage_invoice float, Selling_price float, HTS_code nvarchar(50), Remark1 nvarchar(max), Fty_price float, Mold_cost float, Collected_mold_cost float, Amortization_qty float, Profit float, Commission float, Remark2 nvarchar(max));
+CREATE TABLE 訂單價格利潤表暫存檔 (利潤表流水號 nvarchar(20), 資料流水號 int, 訂單流水號 nvarchar(50));

@@ -51,4 +51,8 @@ Partial Public Class JALRORIA
         量產出貨明細表.Show()
     End Sub
 
+    Private Sub 訂單價格利潤明細表ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 訂單價格利潤明細表ToolStripMenuItem.Click
+        訂單價格利潤明細表.Show()
+    End Sub
+
 End Class

@@ -300,10 +300,10 @@ Partial Public Class 訂單價格利潤明細表
 
     ''' <summary>
     ''' This handler is wired to TextChanged, so typed text triggers it as well as a pick from the
-    ''' list. Only the exact text "LANDED BRANDED" shows the first grid; any other text shows the
-    ''' second.
+    ''' list; SelectedIndexChanged too, since Mono raises no TextChanged for a pick. Only the exact
+    ''' text "LANDED BRANDED" shows the first grid; any other text shows the second.
     ''' </summary>
-    Private Sub ComboBox10_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox10.TextChanged
+    Private Sub ComboBox10_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox10.TextChanged, ComboBox10.SelectedIndexChanged
         If ComboBox10.Text = "LANDED BRANDED" Then
             清單1_dgv.Visible = True
             清單2_dgv.Visible = False

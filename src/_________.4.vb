@@ -536,10 +536,4 @@ Partial Public Class 訂單價格利潤明細表
 
     End Sub
 
-    Private Sub 加入參數(name As String, value As Object)
-        ' Every parameter is sent as text whatever the cell holds, and a Nothing value becomes an
-        ' empty string rather than a missing parameter, so the column types decide any conversion.
-        cmd.Parameters.AddWithValue(name, CStr(value & ""))
-    End Sub
-
 End Class

@@ -57,6 +57,9 @@ Partial Class 訂單價格利潤明細表
 
     Public Sub New()
         InitializeComponent()
+        ' Taken before the window exists as well as in Load: under Mono, setting it once the window
+        ' exists hangs while another MDI child is maximised.
+        Me.MdiParent = JALRORIA
     End Sub
 
 End Class
