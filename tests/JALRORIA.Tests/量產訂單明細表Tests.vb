@@ -105,6 +105,13 @@ Public Class 量產訂單明細表Tests
         form.Button23.PerformClick()
         form.Button21.PerformClick()
         Assert.Equal(New Size(8, 6), form.PictureBox2.Image.Size)
+
+        form.Button20.PerformClick()
+        form.Button11.PerformClick()
+        Raise(form.PictureBox1, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 100, 10, 0))
+        Raise(form.PictureBox1, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 140, 30, 0))
+        Dim field = Function(name As String) GetType(Global.JALRORIA.量產訂單明細表).GetField(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(form)
+        Assert.Equal({192, 20}, {field("m_Leftx"), field("m_Lefty")})
     End Sub
 
     <Fact>
