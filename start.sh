@@ -15,4 +15,6 @@ port=$(grep -o ',[0-9]*' "$log" | tr -d ,)
 exe=src/bin/Debug/net48/JALRORIA.exe
 sed -i "s/Data Source=127\.0\.0\.1,[0-9]*/Data Source=127.0.0.1,$port/" "$exe.config"
 export MONO_IOMAP=all
+# The program is written for Taiwan's culture: dates such as 2026/03/01 are read in its short format.
+export LANG=zh_TW.UTF-8
 if [ -z "${DISPLAY:-}" ]; then xvfb-run -a -s "-screen 0 1920x1080x24" mono "$exe"; else mono "$exe"; fi

@@ -55,4 +55,10 @@ Partial Public Class JALRORIA
         訂單價格利潤明細表.Show()
     End Sub
 
+    Private Sub 樣品單控制表ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 樣品單控制表ToolStripMenuItem.Click, 樣品單控制表SHOWToolStripMenuItem.Click, 樣品單控制表SALESToolStripMenuItem.Click, 樣品單控制表CONFIRMATIONToolStripMenuItem.Click, 樣品單控制表FITTINGToolStripMenuItem.Click
+        ' The item's text after 樣品單控制表 is the purpose the list is narrowed to.
+        樣品單控制表.用途 = Mid(CType(sender, ToolStripMenuItem).Text, Len("樣品單控制表") + 1)
+        樣品單控制表.Show()
+    End Sub
+
 End Class

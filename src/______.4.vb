@@ -18,6 +18,9 @@ Partial Public Class 樣品單控制表
 
     Public Sub New()
         InitializeComponent()
+        ' Taken before the window exists as well as in Load: under Mono, setting it once the window
+        ' exists hangs while another MDI child is maximised.
+        Me.MdiParent = JALRORIA
     End Sub
 
     'Form 覆寫 Dispose 以清除元件清單。

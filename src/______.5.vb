@@ -11,7 +11,7 @@ Partial Public Class 樣品單控制表
     Private Function SQL值(ByVal 值 As Object) As String
         Return ("" & 值).Replace("'", "''")
     End Function
-    Private Sub DataGridView1_CellClick(sender As System.Object, e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridView1_CellClick(sender As System.Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles 樣品單_dgv.CellClick
         If e.RowIndex = -1 Then
             Exit Sub
         End If
@@ -189,7 +189,7 @@ Partial Public Class 樣品單控制表
         ' and "3.456" gives "3.5".
         TextBox16.Text = Format(Val(TextBox16.Text), "###0.0")
     End Sub
-    Private Sub DataGridView2_CellClick(sender As System.Object, e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridView2_CellClick(sender As System.Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView2.CellClick
         If e.RowIndex = -1 Then
             Exit Sub
         End If
@@ -201,7 +201,7 @@ Partial Public Class 樣品單控制表
             TextBox16.Text = Val(TextBox16.Text) + DataGridView2.Rows(i).Cells("數量").Value
         Next
     End Sub
-    Private Sub DataGridView3_CellClick(sender As System.Object, e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridView3_CellClick(sender As System.Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView3.CellClick
         If e.RowIndex = -1 Then
             Exit Sub
         End If
@@ -209,16 +209,16 @@ Partial Public Class 樣品單控制表
         ' This shows the 1-based position of the row in the grid, not a stored value.
         TextBox8.Text = e.RowIndex + 1
     End Sub
-    Private Sub ComboBox2_SelectedIndexChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub ComboBox2_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles ComboBox2.SelectedIndexChanged
         ComboBox4下拉表單資料載入()
     End Sub
-    Private Sub ComboBox4_SelectedIndexChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub ComboBox4_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles ComboBox4.SelectedIndexChanged
         ComboBox5下拉表單資料載入()
     End Sub
-    Private Sub DateTimePicker2_ValueChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub DateTimePicker2_ValueChanged(sender As System.Object, e As System.EventArgs) Handles DateTimePicker2.ValueChanged
         DateTimePicker2.Format = DateTimePickerFormat.Short
     End Sub
-    Private Sub DateTimePicker1_ValueChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub DateTimePicker1_ValueChanged(sender As System.Object, e As System.EventArgs) Handles DateTimePicker1.ValueChanged
         DateTimePicker1.Format = DateTimePickerFormat.Short
     End Sub
     ''' <summary>
@@ -226,73 +226,73 @@ Partial Public Class 樣品單控制表
     ''' The flag tells it which list to edit and is cleared afterwards so the next opening doesn't
     ''' inherit it. The combo reload runs after the dialog closes, so it picks up the edits.
     ''' </summary>
-    Private Sub Button2_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Button2_Click(sender As System.Object, e As System.EventArgs) Handles Button2.Click
         清單修改.Close()
         季節清單修改 = True
         清單修改.ShowDialog()
         ComboBox7下拉表單資料載入()
         季節清單修改 = False
     End Sub
-    Private Sub Button3_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Button3_Click(sender As System.Object, e As System.EventArgs) Handles Button3.Click
         清單修改.Close()
         國家清單修改 = True
         清單修改.ShowDialog()
         ComboBox1下拉表單資料載入()
         國家清單修改 = False
     End Sub
-    Private Sub Button1_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
         清單修改.Close()
         PURPOSE清單修改 = True
         清單修改.ShowDialog()
         ComboBox3下拉表單資料載入()
         PURPOSE清單修改 = False
     End Sub
-    Private Sub Button14_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Button14_Click(sender As System.Object, e As System.EventArgs) Handles Button14.Click
         部件清單控制表.Close()
         部件清單修改 = True
         部件清單控制表.ShowDialog()
         ComboBox6下拉表單資料載入()
         部件清單修改 = False
     End Sub
-    Private Sub Button17_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Button17_Click(sender As System.Object, e As System.EventArgs) Handles Button17.Click
         PA = ""
         供應商管理_製鞋樣品.Show()
         供應商管理_製鞋樣品.BringToFront()
     End Sub
-    Private Sub Button18_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Button18_Click(sender As System.Object, e As System.EventArgs) Handles Button18.Click
         清單修改.Close()
         顏色清單修改 = True
         清單修改.ShowDialog()
         Set_清單1()
         顏色清單修改 = False
     End Sub
-    Private Sub Button22_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Button22_Click(sender As System.Object, e As System.EventArgs) Handles Button22.Click
         ' Show is modeless, so ComboBox8 reloads right away, before anything is changed in the
         ' factory editor.
         FACTORY_資料管理.Show()
         FACTORY_資料管理.BringToFront()
         ComboBox8下拉表單資料載入()
     End Sub
-    Private Sub Button28_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Button28_Click(sender As System.Object, e As System.EventArgs) Handles Button28.Click
         清單修改.Close()
         客戶清單修改 = True
         清單修改.ShowDialog()
         ComboBox2下拉表單資料載入()
         客戶清單修改 = False
     End Sub
-    Private Sub Button13_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Button13_Click(sender As System.Object, e As System.EventArgs) Handles Button13.Click
         DateTimePicker2.Format = DateTimePickerFormat.Custom
         DateTimePicker2.CustomFormat = " "
     End Sub
-    Private Sub Button4_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Button4_Click(sender As System.Object, e As System.EventArgs) Handles Button4.Click
         DateTimePicker1.Format = DateTimePickerFormat.Custom
         DateTimePicker1.CustomFormat = " "
     End Sub
-    Private Sub Button25_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Button25_Click(sender As System.Object, e As System.EventArgs) Handles Button25.Click
         DateTimePicker5.Format = DateTimePickerFormat.Custom
         DateTimePicker5.CustomFormat = " "
     End Sub
-    Private Sub Button24_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Button24_Click(sender As System.Object, e As System.EventArgs) Handles Button24.Click
         DateTimePicker4.Format = DateTimePickerFormat.Custom
         DateTimePicker4.CustomFormat = " "
     End Sub
@@ -396,7 +396,7 @@ Partial Public Class 樣品單控制表
     ''' one new item line is added with quantity '0' and 樣品備註 as its note, and one blank part record
     ''' is added per DataGridView4 row. All of these share the new serial.
     ''' </summary>
-    Private Sub Button7_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Button7_Click(sender As System.Object, e As System.EventArgs) Handles Button7.Click
         新增準備4_1()
         新增準備4_2()
         If conn.State = ConnectionState.Closed Then

@@ -18,10 +18,10 @@ Public Class SqlServerStandInTests
     <Fact>
     Public Sub TopOneOrderByDescTakesTheLargest()
         For Each n In {3, 11, 7}
-            Exec("INSERT INTO 樣品訂單清單 (SO, 流水號) VALUES (N'TOP', @n)", "@n", n)
+            Exec("INSERT INTO 訂單控制表 (資料流水號, 訂單流水號) VALUES (@n, N'TOP')", "@n", n)
         Next
-        Dim rows = Query("SELECT TOP(1) 流水號 FROM 樣品訂單清單 WHERE SO LIKE N'TOP' ORDER BY 流水號 DESC")
-        Exec("DELETE FROM 樣品訂單清單 WHERE SO = 'TOP'")
+        Dim rows = Query("SELECT TOP(1) 資料流水號 FROM 訂單控制表 WHERE 訂單流水號 LIKE N'TOP' ORDER BY 資料流水號 DESC")
+        Exec("DELETE FROM 訂單控制表 WHERE 訂單流水號 = 'TOP'")
         Assert.Equal(1, rows.Rows.Count)
         Assert.Equal(11, rows.Rows(0)(0))
     End Sub

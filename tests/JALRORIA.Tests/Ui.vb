@@ -49,6 +49,25 @@ Friend Module Ui
         Return shown
     End Function
 
+    ''' <summary>Runs action; when it opens a dialog of type T, work is done on it and the dialog closed.</summary>
+    Public Sub WhileOpen(Of T As Form)(action As Action, work As Action(Of T))
+        Dim timer As New Timer With {.Interval = 50}
+        AddHandler timer.Tick,
+            Sub()
+                For Each dialog In Application.OpenForms.OfType(Of T)().Where(Function(f) Not f.IsDisposed AndAlso f.Visible).ToList()
+                    timer.Stop()
+                    work(dialog)
+                    dialog.Close()
+                Next
+            End Sub
+        timer.Start()
+        Try
+            action()
+        Finally
+            timer.Dispose()
+        End Try
+    End Sub
+
     Private Function AllControls(parent As Control) As IEnumerable(Of Control)
         Return parent.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(AllControls(c)))
     End Function
