@@ -154,19 +154,19 @@ Partial Public Class 列印_樣品單
     ''' Clicking any of the three checkboxes checks it and clears the other two, so exactly one
     ''' stays checked.
     ''' </summary>
-    Private Sub CheckBox3_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox3_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox3.Click
         CheckBox3.Checked = True
         CheckBox1.Checked = False
         CheckBox2.Checked = False
     End Sub
 
-    Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox1.Click
         CheckBox3.Checked = False
         CheckBox1.Checked = True
         CheckBox2.Checked = False
     End Sub
 
-    Private Sub CheckBox2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox2.Click
         CheckBox3.Checked = False
         CheckBox1.Checked = False
         CheckBox2.Checked = True

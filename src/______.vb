@@ -8,7 +8,7 @@ Partial Public Class 列印_樣品單
 
     Dim xlBook As Excel.Workbook
     '退出
-    Private Sub Button1_Click(sender As Object, e As EventArgs)
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         列印用SQL = ""
         Me.Close()
     End Sub

@@ -9,7 +9,7 @@ Partial Public Class 列印_預告訂單
     Dim xlBook As Microsoft.Office.Interop.Excel.Workbook
 
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs)
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
 
         全域變數.列印用SQL = ""
         Me.Close()

@@ -180,7 +180,7 @@ Partial Public Class 列印_預告訂單
         myExcel.Selection.ShapeRange.Height = 59
     End Sub
 
-    Private Sub CheckBox3_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckBox3_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox3.Click
         ' Sets itself back to checked, so clicking the already checked box cannot leave CheckBox1
         ' to CheckBox3 all unchecked.
         CheckBox3.Checked = True
@@ -189,20 +189,20 @@ Partial Public Class 列印_預告訂單
 
     End Sub
 
-    Private Sub CheckBox1_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckBox1_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox1.Click
         CheckBox3.Checked = False
         CheckBox1.Checked = True
         CheckBox2.Checked = False
 
     End Sub
 
-    Private Sub CheckBox2_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckBox2_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox2.Click
         CheckBox3.Checked = False
         CheckBox1.Checked = False
         CheckBox2.Checked = True
     End Sub
 
-    Private Sub CheckBox4_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckBox4_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox4.Click
         ' Same rule as CheckBox1 to CheckBox3: exactly one of CheckBox4 to CheckBox6 stays
         ' checked.
         CheckBox4.Checked = True
@@ -210,13 +210,13 @@ Partial Public Class 列印_預告訂單
         CheckBox6.Checked = False
     End Sub
 
-    Private Sub CheckBox5_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckBox5_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox5.Click
         CheckBox4.Checked = False
         CheckBox5.Checked = True
         CheckBox6.Checked = False
     End Sub
 
-    Private Sub CheckBox6_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckBox6_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox6.Click
         CheckBox4.Checked = False
         CheckBox5.Checked = False
         CheckBox6.Checked = True

@@ -18,7 +18,7 @@ Partial Public Class 列印_樣品單_NEW
             xlSheet.Cells(1, 4) = "CONFIRMATION SAMPLE ORDER (確認樣品單)"
         ElseIf DataGridView1.Rows(0).Cells("狀態").Value.ToString = "SHOW" Then
             xlSheet.Cells(1, 4) = "SHOW SAMPLE ORDER (秀展樣品單)"
-        ElseIf DataGridView1.Rows(0).Cells("狀態").Value.ToString = "TRIAL " Then
+        ElseIf DataGridView1.Rows(0).Cells("狀態").Value.ToString = "TRIAL" Then
             xlSheet.Cells(1, 4) = "TRIAL SAMPLE ORDER (試穿樣品單)"
         End If
         xlSheet.Cells(2, 1) = "範例市範例大道1號"

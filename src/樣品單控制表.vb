@@ -32,9 +32,10 @@ Partial Public Class 樣品單控制表
     End Sub
 
     ''' <summary>The sample orders, columns 0 to 18 in the order CellClick reads them.</summary>
+    Private Const 樣品單SQL As String = "SELECT SO, 季節, 客戶, 型體號碼, 型體名稱, 國家, 狀態, REQ, ETA, 數量, 備註, ISS_DATE, 版次, 工廠, 楦頭編號, C_N, 中底, 模具編號, CN FROM 樣品訂單控制表 "
+
     Private Sub Set_樣品單清單()
-        SQL1 = "SELECT SO, 季節, 客戶, 型體號碼, 型體名稱, 國家, 狀態, REQ, ETA, 數量, 備註, ISS_DATE, 版次, 工廠, 楦頭編號, C_N, 中底, 模具編號, CN FROM 樣品訂單控制表 " &
-               If(用途 = "", "", "WHERE 狀態 LIKE @狀態 ") & "ORDER BY SO DESC"
+        SQL1 = 樣品單SQL & If(用途 = "", "", "WHERE 狀態 LIKE @狀態 ") & "ORDER BY SO DESC"
         Set_清單(樣品單_dgv, ds, "@狀態", 用途)
     End Sub
 
@@ -56,6 +57,21 @@ Partial Public Class 樣品單控制表
         cmd.Parameters.Clear()
         conn.Close()
         grid.DataSource = 資料.Tables(0)
+    End Sub
+
+    ''' <summary>Opens a print form for the chosen order, handing it over in 列印用SQL with its SO and 版次.</summary>
+    Private Sub Button32_Click(sender As Object, e As EventArgs) Handles Button32.Click, Button29.Click
+        列印用SQL = 樣品單SQL & "WHERE SO LIKE @SO AND 版次 LIKE @版次"
+        If sender Is Button32 Then
+            列印_樣品單.SO = TextBox1.Text
+            列印_樣品單.版次 = TextBox3.Text
+            列印_樣品單.PictureBox1.Image = PictureBox1.Image
+            列印_樣品單.Show()
+        Else
+            列印_樣品單_NEW.SO = TextBox1.Text
+            列印_樣品單_NEW.版次 = TextBox3.Text
+            列印_樣品單_NEW.Show()
+        End If
     End Sub
 
     ''' <summary>The colourway lines of the order in TextBox1, 版次 TextBox3; 項次 in column 0 and 流水號 in 7.</summary>

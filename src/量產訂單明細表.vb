@@ -113,6 +113,14 @@ Partial Public Class 量產訂單明細表
         conn.Close()
     End Sub
 
+    ''' <summary>Opens 列印_預告訂單 for the order shown, handed over in 列印用SQL with its number.</summary>
+    Private Sub Button12_Click(sender As Object, e As EventArgs) Handles Button12.Click
+        列印用SQL = "SELECT * FROM 訂單明細表抬頭 WHERE 訂單流水號 LIKE @訂單流水號"
+        列印_預告訂單.訂單流水號 = TextBox13.Text
+        列印_預告訂單.PictureBox1.Image = PictureBox2.Image
+        列印_預告訂單.Show()
+    End Sub
+
     ''' <summary>The order's attachment list.</summary>
     Private Sub Set_清單2()
         Set_清單(DataGridView2, ds3, "SELECT 附件數 FROM 訂單附件資料 WHERE 訂單流水號 LIKE @OrderNo ORDER BY 附件數")

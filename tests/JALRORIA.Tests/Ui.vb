@@ -9,6 +9,11 @@ Friend Module Ui
         End Get
     End Property
 
+    ''' <summary>The Excel stand-in that a print form made, from its xlApp field.</summary>
+    Public Function ExcelOf(form As Form) As Microsoft.Office.Interop.Excel.Application
+        Return form.GetType().GetField("xlApp", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(form)
+    End Function
+
     ''' <summary>Raises a grid's CellClick for a cell, as a mouse click does.</summary>
     Public Sub ClickCell(grid As DataGridView, column As Integer, row As Integer)
         GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, {New DataGridViewCellEventArgs(column, row)})

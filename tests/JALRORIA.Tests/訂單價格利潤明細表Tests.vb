@@ -158,7 +158,7 @@ Public Class 訂單價格利潤明細表Tests
         Dim form = Open()
         Dim said = Answering(Sub() form.Button8.PerformClick())
         Assert.Contains(said, Function(t) t.Contains("列印完成"))
-        Dim app = CType(GetType(Global.JALRORIA.訂單價格利潤明細表).GetField("xlApp", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(form), Excel.Application)
+        Dim app = ExcelOf(form)
         Dim sheets = app.ActiveWorkbook.Worksheets
         Assert.Equal({"彙總", "LANDED BRANDED", "FIRST COST", "Sheet1"}, Enumerable.Range(1, sheets.Count).Select(Function(i) CStr(sheets(i).Name)).ToArray())
         Dim first = CType(sheets("FIRST COST"), Excel.Worksheet)
@@ -180,6 +180,6 @@ Public Class 訂單價格利潤明細表Tests
         全域變數.列印用SQL = ""
         Dim said = Answering(Sub() form.Button8.PerformClick())
         Assert.Contains(said, Function(t) t.Contains("請先搜尋資料後再行列印"))
-        Assert.Null(GetType(Global.JALRORIA.訂單價格利潤明細表).GetField("xlApp", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(form))
+        Assert.Null(ExcelOf(form))
     End Sub
 End Class
