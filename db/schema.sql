@@ -22,5 +22,6 @@ CREATE TABLE 國家清單 (國家 nvarchar(50));
 CREATE TABLE PURPOSE清單 (PURPOSE nvarchar(50));
 CREATE TABLE 顏色清單 (顏色 nvarchar(100));
 CREATE TABLE 客戶清單 (客戶 nvarchar(100));
-CREATE TABLE 部件清單 (部件 nvarchar(100));
+CREATE TABLE 部件清單 (部件 nvarchar(100), 類別 nvarchar(10));
 CREATE TABLE 廠商清單 (廠商 nvarchar(100), 電話 nvarchar(50));
+CREATE TABLE 系統使用者 (帳號 nvarchar(50), 姓名 nvarchar(50));

@@ -61,4 +61,18 @@ Partial Public Class JALRORIA
         樣品單控制表.Show()
     End Sub
 
+    Private Sub 樣品進度表ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 樣品進度表DEVELOPMENTToolStripMenuItem.Click, 樣品進度表SHOWToolStripMenuItem.Click, 樣品進度表SALESToolStripMenuItem.Click, 樣品進度表CONFIRMATIONToolStripMenuItem.Click, 樣品進度表TITTINGToolStripMenuItem.Click
+        樣品進度表.用途 = If(sender Is 樣品進度表TITTINGToolStripMenuItem, "FITTING", Mid(CType(sender, ToolStripMenuItem).Text, Len("樣品進度表") + 1))
+        樣品進度表.Show()
+    End Sub
+
+    Private Sub 樣品進度表英文版ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 樣品進度表英文版DEVELOPMENTToolStripMenuItem.Click, 樣品進度表英文版SALESToolStripMenuItem.Click, 樣品進度表英文版SHOWToolStripMenuItem.Click, 樣品進度表英文版CONFIRMATIONToolStripMenuItem.Click
+        樣品進度表_英文版_.用途 = Mid(CType(sender, ToolStripMenuItem).Text, Len("樣品進度表英文版") + 1)
+        樣品進度表_英文版_.Show()
+    End Sub
+
+    Private Sub 系統使用者管理ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 系統使用者管理ToolStripMenuItem.Click
+        系統使用者管理.Show()
+    End Sub
+
 End Class

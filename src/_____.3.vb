@@ -112,13 +112,10 @@ Partial Public Class 樣品進度表
                     End If
                 End If
             Next
-            ' This reset sits inside the outer loop, so the bar and 最終數 return to zero after every
-            ' DataGridView1 row, not only once after the last one.
-            JALRORIA.ToolStripProgressBar1.Value = 0
-            全域變數.最終數 = 0
-
-
         Next
+        ' Once every row has been processed, the progress bar is set back to 0 and 最終數 is cleared.
+        JALRORIA.ToolStripProgressBar1.Value = 0
+        全域變數.最終數 = 0
     End Sub
 
 End Class

@@ -142,11 +142,10 @@ Partial Public Class 樣品進度表
 
                 End If
             Next
-            ' Resets the shared progress bar and 最終數 after each sample row, so the bar starts from
-            ' zero for the next one.
-            JALRORIA.ToolStripProgressBar1.Value = 0
-            最終數 = 0
         Next
+        ' Once every row has been processed, the progress bar is set back to 0 and 最終數 is cleared.
+        JALRORIA.ToolStripProgressBar1.Value = 0
+        最終數 = 0
 
     End Sub
 End Class

@@ -5,6 +5,9 @@ Partial Public Class 系統使用者管理
 
     Public Sub New()
         InitializeComponent()
+        ' Taken before the window exists as well as in Load: under Mono, setting it once the window
+        ' exists hangs while another MDI child is maximised.
+        Me.MdiParent = JALRORIA
     End Sub
 
     'Form 覆寫 Dispose 以清除元件清單。

@@ -87,7 +87,7 @@ Public Class 部件清單控制表
     Inherits 清單編輯
 
     Private Sub 部件清單控制表_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        載入("部件清單", "部件")
+        載入("部件清單", "部件", "類別")
     End Sub
 End Class
 
