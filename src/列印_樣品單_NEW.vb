@@ -83,7 +83,7 @@ Partial Public Class 列印_樣品單_NEW
     ''' <summary>The part block: labels in column A, rows 16 to 19 + N1, bordered.</summary>
     Private Sub BB(ByVal myExcel As Excel.Application, ByVal xlSheet As Excel.Worksheet)
         xlSheet.Range("A16:F" & 19 + N1).Select()
-        邊框(myExcel)
+        Excel格式.外框(myExcel)
         xlSheet.Columns("A").Select()
         myExcel.Selection.ColumnWidth = 20
     End Sub
@@ -101,7 +101,7 @@ Partial Public Class 列印_樣品單_NEW
     ''' <summary>The remarks block, rows 20 + N1 down to N5, bordered.</summary>
     Private Sub DD(ByVal myExcel As Excel.Application, ByVal xlSheet As Excel.Worksheet)
         xlSheet.Range("A" & N1 + 20 & ":F" & Math.Max(N5, N1 + 20)).Select()
-        邊框(myExcel)
+        Excel格式.外框(myExcel)
     End Sub
 
     ''' <summary>Page setup: columns A to F on one page wide, rows 1 to 15 repeated on every page.</summary>
@@ -117,14 +117,5 @@ Partial Public Class 列印_樣品單_NEW
             .FitToPagesTall = 0
         End With
         myExcel.Application.PrintCommunication = True
-    End Sub
-
-    Private Sub 邊框(ByVal myExcel As Excel.Application)
-        For Each edge In {Excel.XlBordersIndex.xlEdgeLeft, Excel.XlBordersIndex.xlEdgeTop, Excel.XlBordersIndex.xlEdgeBottom, Excel.XlBordersIndex.xlEdgeRight}
-            With myExcel.Selection.Borders(edge)
-                .LineStyle = Excel.XlLineStyle.xlContinuous
-                .Weight = Excel.XlBorderWeight.xlMedium
-            End With
-        Next
     End Sub
 End Class

@@ -10,7 +10,7 @@ Partial Public Class 樣品進度表_英文版_
     Friend WithEvents DataGridView6 As New DataGridView
     Friend WithEvents DataGridView7 As New DataGridView
     Friend WithEvents DataGridView8 As New DataGridView
-    Friend WithEvents Button1 As New Button With {.Text = "EXCEL", .Location = New Point(10, 10), .Size = New Size(120, 30)}
+    Friend WithEvents Button1 As New Button
     Dim xlApp As Excel.Application
     Dim xlBook As Excel.Workbook
     ''' <summary>The purpose (狀態) whose sample lines are shown, set by the menu item that opens the form.</summary>
@@ -19,15 +19,8 @@ Partial Public Class 樣品進度表_英文版_
     Dim FFGG As Integer
 
     Public Sub New()
-        PictureBox2 = New PictureBox With {.Location = New Point(140, 10), .Size = New Size(120, 90), .SizeMode = PictureBoxSizeMode.Zoom}
-        DataGridView1.SetBounds(10, 110, 1880, 500)
-        Dim 部件 = {DataGridView3, DataGridView4, DataGridView5, DataGridView6, DataGridView7, DataGridView8}
-        For i = 0 To 部件.Length - 1
-            部件(i).SetBounds(10 + i * 315, 620, 305, 330)
-        Next
-        Controls.AddRange(部件)
-        Controls.AddRange({DataGridView1, PictureBox2, Button1})
-        ClientSize = New Size(1914, 971)
+        PictureBox2 = New PictureBox
+        樣品進度表資料.版面(Me, DataGridView1, {DataGridView3, DataGridView4, DataGridView5, DataGridView6, DataGridView7, DataGridView8}, PictureBox2, Button1)
         Text = "樣品進度表_英文版_"
         ' Taken before the window exists as well as in Load: under Mono, setting it once the window
         ' exists hangs while another MDI child is maximised.
@@ -56,12 +49,9 @@ Partial Public Class 樣品進度表_英文版_
         xlSheet.Activate()
         FFGG = 樣品進度表資料.匯出(xlSheet, DataGridView1, "SAMPLE PROGRESS " & 用途)
         AA(xlApp, xlSheet)
-        For i = 0 To DataGridView1.Rows.Count - 1
-            PictureBox2.Image = 樣品進度表資料.圖片(DataGridView1.Rows(i).Cells("型體號碼").Value)
-            If PictureBox2.Image IsNot Nothing Then
-                N3 = i + 4
-                BB(xlApp, xlSheet)
-            End If
-        Next
+        樣品進度表資料.貼圖(DataGridView1, PictureBox2, Sub(row)
+                                                         N3 = row
+                                                         BB(xlApp, xlSheet)
+                                                     End Sub)
     End Sub
 End Class

@@ -51,8 +51,31 @@ Module 樣品進度表資料
         Return 樣品.Rows.Count + 3
     End Function
 
+    ''' <summary>Lays out a progress table: the Excel button, the picture, the rows and the six part grids below.</summary>
+    Sub 版面(form As Form, 樣品 As DataGridView, 部件 As DataGridView(), 圖 As PictureBox, 按鈕 As Button)
+        按鈕.SetBounds(10, 10, 120, 30)
+        按鈕.Text = "EXCEL"
+        圖.SetBounds(140, 10, 120, 90)
+        圖.SizeMode = PictureBoxSizeMode.Zoom
+        樣品.SetBounds(10, 110, 1880, 500)
+        For i = 0 To 部件.Length - 1
+            部件(i).SetBounds(10 + i * 315, 620, 305, 330)
+        Next
+        form.Controls.AddRange(部件)
+        form.Controls.AddRange({樣品, 圖, 按鈕})
+        form.ClientSize = New Size(1914, 971)
+    End Sub
+
+    ''' <summary>For each row with a style picture: loads it into 圖 and hands the sheet row to 貼上.</summary>
+    Sub 貼圖(樣品 As DataGridView, 圖 As PictureBox, 貼上 As Action(Of Integer))
+        For i = 0 To 樣品.Rows.Count - 1
+            圖.Image = 圖片(樣品.Rows(i).Cells("型體號碼").Value)
+            If 圖.Image IsNot Nothing Then 貼上(i + 4)
+        Next
+    End Sub
+
     ''' <summary>A picture of the style, or Nothing.</summary>
-    Function 圖片(型體號碼 As Object) As Image
+    Private Function 圖片(型體號碼 As Object) As Image
         Dim 圖 = 查詢("SELECT TOP(1) 圖片 FROM 鞋型圖片資料庫 WHERE 形體號 LIKE @形體號", "@形體號", "" & 型體號碼)
         If 圖.Rows.Count = 0 OrElse IsDBNull(圖.Rows(0)(0)) Then Return Nothing
         Return Image.FromStream(New MemoryStream(CType(圖.Rows(0)(0), Byte())))

@@ -108,7 +108,7 @@ Partial Public Class 訂單價格利潤明細表
             .HorizontalAlignment = Excel.Constants.xlCenter
             .VerticalAlignment = Excel.Constants.xlCenter
         End With
-        邊框(myExcel)
+        Excel格式.外框(myExcel)
     End Sub
 
     ''' <summary>Lays out a data sheet: header row 3, data rows 4 to N1 + 4, columns A:AH.</summary>
@@ -127,7 +127,7 @@ Partial Public Class 訂單價格利潤明細表
             .WrapText = True
         End With
         xlSheet.Range("A3:AH" & N1 + 4).Select()
-        邊框(myExcel)
+        Excel格式.外框(myExcel)
         myExcel.ActiveSheet.PageSetup.PrintArea = "$A:$AH"
         With myExcel.ActiveSheet.PageSetup
             .PrintTitleRows = "$1:$3"
@@ -135,14 +135,5 @@ Partial Public Class 訂單價格利潤明細表
             .FitToPagesWide = 1
             .FitToPagesTall = False
         End With
-    End Sub
-
-    Private Sub 邊框(ByVal myExcel As Excel.Application)
-        For Each edge In {Excel.XlBordersIndex.xlEdgeLeft, Excel.XlBordersIndex.xlEdgeTop, Excel.XlBordersIndex.xlEdgeBottom, Excel.XlBordersIndex.xlEdgeRight}
-            With myExcel.Selection.Borders(edge)
-                .LineStyle = Excel.XlLineStyle.xlContinuous
-                .Weight = Excel.XlBorderWeight.xlMedium
-            End With
-        Next
     End Sub
 End Class
