@@ -42,7 +42,8 @@ trap 'kill $server $ftp 2>/dev/null; rm -rf "$work"' EXIT
 export MONO_IOMAP=all
 # The program is written for Taiwan's culture: dates such as 2026/03/01 are read in its short format.
 export LANG=zh_TW.UTF-8
-runner=$(ls -d ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48)/xunit.console.exe
+packages=$(dotnet nuget locals global-packages -l | sed "s/^global-packages: *//")
+runner="$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
 out=tests/JALRORIA.Tests/bin/Debug/net48
 rm -f "$out/results.xml"
 xvfb-run -a -s "-screen 0 1920x1080x24" mono "$runner" "$out/JALRORIA.Tests.dll" -noshadow -noappdomain -xml "$out/results.xml" "$@"; rc=$?
