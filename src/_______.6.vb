@@ -83,6 +83,7 @@ Partial Public Class 量產訂單明細表
                                           SalesOrder = @SalesOrder, CustomerName = @CustomerName, 下單日 = @OrderDate, 交期 = @DueDate, ETADate = @ETADate, 
                                           CreatedDate = @CreatedDate, Brand = @Brand
                 WHERE (訂單流水號 LIKE @OrderNo)"
+        cmd.Connection = conn
         cmd.CommandText = SQL1
         cmd.Parameters.Clear()
         cmd.Parameters.AddWithValue("@ModeOfDelivery", ComboBox4.Text)

@@ -16,7 +16,9 @@ Public Module 全域變數
     Public 部件清單修改 As Boolean
     Public 驗貨報告 As Object
     Public FTP實體位置 As String = My.Settings.FTP實體位置
-    Public FTP位置 As String = My.Settings.FTP位置
+    ''' <summary>The attachment folder's address (FTP位置) split at "/": AA(1) is the folder; Target1 is its ftp:// URL.</summary>
+    Public AA As String() = Split(My.Settings.FTP位置, "/")
+    Public Target1 As String = "ftp://" & My.Settings.FTP位置 & "/"
     Public FTP帳號 As String = My.Settings.FTP帳號
     Public FTP密碼 As String = My.Settings.FTP密碼
 

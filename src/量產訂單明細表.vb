@@ -3,10 +3,6 @@ Imports System.Data.SqlClient
 Partial Public Class 量產訂單明細表
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>The FTP folder's address split at "/", AA(1) its folder; Target1 its URL.</summary>
-    Dim AA() As String
-    Dim Target1 As String
-
     ''' <summary>
     ''' Opens inside JALRORIA for the order that 量產出貨明細表 handed over in PA, and clears PA so
     ''' the shipment list is not left filtered.
@@ -16,8 +12,6 @@ Partial Public Class 量產訂單明細表
         TextBox13.Text = 全域變數.PA
         全域變數.PA = ""
         GroupBox1.Visible = False
-        AA = Split(全域變數.FTP位置, "/")
-        Target1 = "ftp://" & 全域變數.FTP位置 & "/"
 
         Set_抬頭()
         Set_清單(DataGridView3, ds, "SELECT 客戶訂單號, 型體號碼, APMA確認 AS 顏色, 訂單數量, 客戶交期 AS 交期開始, 客戶交期1 AS 交期結束, 備註, 工廠回復交期 AS 工廠交期, BUYER, 資料流水號 FROM 訂單控制表 WHERE 訂單流水號 LIKE @OrderNo ORDER BY 資料流水號")

@@ -1,6 +1,6 @@
 #!/usr/bin/env bash
 # Builds the program, its stand-ins and the tests, starts the SQL Server stand-in on a free port with
-# a new database from db/schema.sql, then runs the tests under Mono and Xvfb.
+# a new database from db/schema.sql and vsftpd on a free port, then runs the tests under Mono and Xvfb.
 set -u
 cd "$(dirname "$0")/.."
 dotnet build stubs/SqlServer -nologo -v q || exit 1
@@ -12,32 +12,12 @@ for _ in $(seq 100); do grep -q listening "$work/sql.log" && break; sleep 0.1; d
 export JALRORIA_SQL_PORT=$(grep -o ',[0-9]*' "$work/sql.log" | tr -d ,)
 [ -n "$JALRORIA_SQL_PORT" ] || { cat "$work/sql.log"; echo "0 passed, 1 failed"; exit 1; }
 # Debian's vsftpd on a free port: anonymous users may write and delete in attachments/.
+. scripts/vsftpd.sh
 export JALRORIA_FTP_ROOT="$work/ftp"
-mkdir -p "$JALRORIA_FTP_ROOT/attachments" && chmod 755 "$work" "$JALRORIA_FTP_ROOT" && chown ftp "$JALRORIA_FTP_ROOT/attachments"
-free_port() { local p; while :; do p=$((20000 + RANDOM % 40000)); (exec 3<>"/dev/tcp/127.0.0.1/$p") 2>/dev/null || { echo $p; return; }; done; }
-export JALRORIA_FTP_PORT=$(free_port)
-pasv=$(free_port)
-cat > "$work/vsftpd.conf" <<CONF
-listen=YES
-listen_address=127.0.0.1
-listen_port=$JALRORIA_FTP_PORT
-background=NO
-anonymous_enable=YES
-no_anon_password=YES
-anon_root=$JALRORIA_FTP_ROOT
-write_enable=YES
-anon_upload_enable=YES
-anon_other_write_enable=YES
-local_enable=NO
-pasv_address=127.0.0.1
-pasv_min_port=$pasv
-pasv_max_port=$((pasv + 5))
-seccomp_sandbox=NO
-secure_chroot_dir=/var/run/vsftpd/empty
-CONF
-mkdir -p /var/run/vsftpd/empty
-/usr/sbin/vsftpd "$work/vsftpd.conf" > "$work/ftp.log" 2>&1 &
-ftp=$!
+chmod 755 "$work"
+start_ftp "$JALRORIA_FTP_ROOT"
+export JALRORIA_FTP_PORT=$FTP_PORT
+ftp=$FTP_PID
 trap 'kill $server $ftp 2>/dev/null; rm -rf "$work"' EXIT
 export MONO_IOMAP=all
 # The program is written for Taiwan's culture: dates such as 2026/03/01 are read in its short format.

@@ -36,7 +36,7 @@ Namespace My
         End Property
 
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("jalroria")>
+         Global.System.Configuration.DefaultSettingValueAttribute("anonymous")>
         Public ReadOnly Property FTP帳號() As String
             Get
                 Return CType(Me("FTP帳號"), String)
@@ -44,7 +44,7 @@ Namespace My
         End Property
 
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("jalroria")>
+         Global.System.Configuration.DefaultSettingValueAttribute("")>
         Public ReadOnly Property FTP密碼() As String
             Get
                 Return CType(Me("FTP密碼"), String)
