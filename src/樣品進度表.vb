@@ -19,7 +19,6 @@ Partial Public Class 樣品進度表
     Public Sub New()
         PictureBox2 = New PictureBox
         樣品進度表資料.版面(Me, DataGridView1, {DataGridView3, DataGridView4, DataGridView5, DataGridView6, DataGridView7, DataGridView8}, PictureBox2, Button1)
-        Text = "樣品進度表"
         ' Taken before the window exists as well as in Load: under Mono, setting it once the window
         ' exists hangs while another MDI child is maximised.
         Me.MdiParent = JALRORIA

@@ -92,12 +92,6 @@ Public Class Workbook
         ActiveSheet = Worksheets.Insert(0)
     End Sub
 
-    Public ReadOnly Property Sheets As Sheets
-        Get
-            Return Worksheets
-        End Get
-    End Property
-
     Public Sub Activate()
         Application.Workbooks.Active = Me
     End Sub
@@ -215,10 +209,6 @@ Public Class Worksheet
         book.Activate()
     End Sub
 
-    Public Sub [Select](Optional Replace As Object = Nothing)
-        Activate()
-    End Sub
-
     Public Function Pictures(Optional Index As Object = Nothing) As Object
         If Index IsNot Nothing Then Return Pasted(CInt(Index) - 1)
         Return New Pictures(Me)
@@ -329,15 +319,6 @@ Public Class Range
                 Next
             Next
             sheet.Application.Version += 1
-        End Set
-    End Property
-
-    Public Property Formula As Object
-        Get
-            Return Value
-        End Get
-        Set(value As Object)
-            Me.Value = value
         End Set
     End Property
 

@@ -241,9 +241,9 @@ Class TdsReader
     Function TypedValue() As Object
         Dim type = [Byte]()
         Select Case type
-            Case &HE7, &HA7, &HAF, &HEF, &HA5, &HAD
+            Case &HE7, &HA5
                 Dim maxLength = Word()
-                Dim isText = type <> &HA5 AndAlso type <> &HAD
+                Dim isText = type = &HE7
                 If isText Then Take(5)
                 Dim raw As Byte()
                 If maxLength = &HFFFF Then
@@ -262,8 +262,8 @@ Class TdsReader
                     raw = Take(length)
                 End If
                 If Not isText Then Return raw
-                Return If(type = &HE7 OrElse type = &HEF, Encoding.Unicode.GetString(raw), Encoding.Default.GetString(raw))
-            Case &H26, &H68, &H6D, &H6E, &H6F, &H24
+                Return Encoding.Unicode.GetString(raw)
+            Case &H26, &H68, &H6D, &H6F
                 [Byte]()
                 Dim length = [Byte]()
                 If length = 0 Then Return DBNull.Value
@@ -271,14 +271,10 @@ Class TdsReader
                 Select Case type
                     Case &H68 : Return raw(0) <> 0
                     Case &H6D : Return If(length = 4, CDbl(BitConverter.ToSingle(raw, 0)), BitConverter.ToDouble(raw, 0))
-                    Case &H6E
-                        Dim money = If(length = 4, BitConverter.ToInt32(raw, 0), (CLng(BitConverter.ToInt32(raw, 0)) << 32) Or BitConverter.ToUInt32(raw, 4))
-                        Return money / 10000.0
                     Case &H6F
                         Dim days = If(length = 4, BitConverter.ToUInt16(raw, 0), BitConverter.ToInt32(raw, 0))
                         Dim ticks = If(length = 4, BitConverter.ToUInt16(raw, 2) * 60.0 * 1000, BitConverter.ToUInt32(raw, 4) * 10.0 / 3)
                         Return New DateTime(1900, 1, 1).AddDays(days).AddMilliseconds(ticks)
-                    Case &H24 : Return New Guid(raw).ToString()
                     Case Else
                         Select Case length
                             Case 1 : Return CLng(raw(0))
@@ -287,33 +283,6 @@ Class TdsReader
                             Case Else : Return BitConverter.ToInt64(raw, 0)
                         End Select
                 End Select
-            Case &H6A, &H6C
-                [Byte]()
-                [Byte]()
-                Dim scale = [Byte]()
-                Dim length = [Byte]()
-                If length = 0 Then Return DBNull.Value
-                Dim raw = Take(length)
-                Dim value As Decimal = 0
-                For i = length - 1 To 1 Step -1
-                    value = value * 256 + raw(i)
-                Next
-                value /= CDec(Math.Pow(10, scale))
-                Return CDbl(If(raw(0) = 0, -value, value))
-            Case &H28, &H29, &H2A, &H2B
-                Dim scale = If(type = &H28, 0, CInt([Byte]()))
-                Dim length = [Byte]()
-                If length = 0 Then Return DBNull.Value
-                Dim raw = Take(length)
-                Dim timeLength = If(type = &H28, 0, If(scale <= 2, 3, If(scale <= 4, 4, 5)))
-                Dim timeValue As Long = 0
-                For i = timeLength - 1 To 0 Step -1
-                    timeValue = timeValue * 256 + raw(i)
-                Next
-                Dim time = TimeSpan.FromTicks(timeValue * CLng(Math.Pow(10, 7 - scale)))
-                If type = &H29 Then Return time.ToString()
-                Dim days = raw(timeLength) Or (CInt(raw(timeLength + 1)) << 8) Or (CInt(raw(timeLength + 2)) << 16)
-                Return New DateTime(1, 1, 1).AddDays(days).Add(time)
             Case Else
                 Throw New NotSupportedException("parameter type 0x" & type.ToString("X2"))
         End Select
