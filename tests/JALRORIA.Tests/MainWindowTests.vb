@@ -1,5 +1,6 @@
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
+<Collection("Program")>
 Public Class MainWindowTests
     <Fact>
     Public Sub NewWindowOpensNumberedChildrenAndCloseAllClosesThem()

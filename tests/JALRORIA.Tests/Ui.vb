@@ -96,3 +96,20 @@ Friend Module Ui
         Next
     End Sub
 End Module
+
+''' <summary>
+''' The tests that drive the program share its main window, which is disposed after the last of them as
+''' the program disposes it when it ends; left to the finalizer, Mono's progress bar host crashes the runner.
+''' </summary>
+<CollectionDefinition("Program")>
+Public Class ProgramCollection
+    Implements ICollectionFixture(Of MainWindowOwner)
+End Class
+
+Public Class MainWindowOwner
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Forms.JALRORIA.Dispose()
+    End Sub
+End Class

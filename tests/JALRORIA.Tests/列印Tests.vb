@@ -3,6 +3,7 @@ Imports System.IO
 Imports Excel = Microsoft.Office.Interop.Excel
 
 ''' <summary>The print forms: a sample order (both layouts) and an order, written to the Excel stand-in.</summary>
+<Collection("Program")>
 Public Class 列印Tests
     Implements IDisposable
 

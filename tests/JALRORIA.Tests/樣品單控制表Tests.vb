@@ -2,6 +2,7 @@ Imports System.Drawing
 Imports System.IO
 
 ''' <summary>The sample order control: list, order click, pickers, list editors and new colourway lines.</summary>
+<Collection("Program")>
 Public Class 樣品單控制表Tests
     Implements IDisposable
 

@@ -2,6 +2,7 @@ Imports System.Drawing
 Imports System.IO
 
 ''' <summary>The sample progress tables: rows of a purpose with their material lists, exported to Excel.</summary>
+<Collection("Program")>
 Public Class 樣品進度表Tests
     Implements IDisposable
 

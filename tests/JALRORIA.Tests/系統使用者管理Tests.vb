@@ -1,3 +1,4 @@
+<Collection("Program")>
 Public Class 系統使用者管理Tests
     Implements IDisposable
 

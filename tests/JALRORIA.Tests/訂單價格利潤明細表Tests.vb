@@ -2,6 +2,7 @@ Imports System.Reflection
 Imports Excel = Microsoft.Office.Interop.Excel
 
 ''' <summary>The order price and profit detail: lists, prices, save, edit, split, delete and print.</summary>
+<Collection("Program")>
 Public Class 訂單價格利潤明細表Tests
     Implements IDisposable
 

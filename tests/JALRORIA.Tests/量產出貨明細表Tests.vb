@@ -2,6 +2,7 @@ Imports System.Drawing
 Imports System.IO
 
 ''' <summary>The shipment list: opened from the main menu, filtered, searched, clicked and edited.</summary>
+<Collection("Program")>
 Public Class 量產出貨明細表Tests
     Implements IDisposable
 

@@ -2,6 +2,7 @@ Imports System.Drawing
 Imports System.IO
 
 ''' <summary>The order detail, opened for the order clicked in the shipment list.</summary>
+<Collection("Program")>
 Public Class 量產訂單明細表Tests
     Implements IDisposable
 
