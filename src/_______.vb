@@ -189,9 +189,6 @@ Public Class 量產出貨明細表
         conn1.Close()
     End Sub
 
-    ''' <summary>
-    ''' The form opens inside the JALRORIA MDI parent, maximised.
-    ''' </summary>
     Public Sub New()
         InitializeComponent()
         ' Taken before the window exists as well as in Load: under Mono, setting it once the window
@@ -199,6 +196,9 @@ Public Class 量產出貨明細表
         Me.MdiParent = JALRORIA
     End Sub
 
+    ''' <summary>
+    ''' The form opens inside the JALRORIA MDI parent, maximised.
+    ''' </summary>
     Private Sub 量產出貨明細表_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.MdiParent = JALRORIA
         Me.WindowState = FormWindowState.Maximized
