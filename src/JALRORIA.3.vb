@@ -56,17 +56,21 @@ Partial Public Class JALRORIA
     End Sub
 
     Private Sub 樣品單控制表ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 樣品單控制表ToolStripMenuItem.Click, 樣品單控制表SHOWToolStripMenuItem.Click, 樣品單控制表SALESToolStripMenuItem.Click, 樣品單控制表CONFIRMATIONToolStripMenuItem.Click, 樣品單控制表FITTINGToolStripMenuItem.Click
-        ' The item's text after 樣品單控制表 is the purpose the list is narrowed to.
+        ' The item's text after 樣品單控制表 is the purpose the list is narrowed to. An open window is
+        ' closed first, since it reads its purpose only in Load.
+        樣品單控制表.Close()
         樣品單控制表.用途 = Mid(CType(sender, ToolStripMenuItem).Text, Len("樣品單控制表") + 1)
         樣品單控制表.Show()
     End Sub
 
     Private Sub 樣品進度表ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 樣品進度表DEVELOPMENTToolStripMenuItem.Click, 樣品進度表SHOWToolStripMenuItem.Click, 樣品進度表SALESToolStripMenuItem.Click, 樣品進度表CONFIRMATIONToolStripMenuItem.Click, 樣品進度表TITTINGToolStripMenuItem.Click
+        樣品進度表.Close()
         樣品進度表.用途 = If(sender Is 樣品進度表TITTINGToolStripMenuItem, "FITTING", Mid(CType(sender, ToolStripMenuItem).Text, Len("樣品進度表") + 1))
         樣品進度表.Show()
     End Sub
 
     Private Sub 樣品進度表英文版ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 樣品進度表英文版DEVELOPMENTToolStripMenuItem.Click, 樣品進度表英文版SALESToolStripMenuItem.Click, 樣品進度表英文版SHOWToolStripMenuItem.Click, 樣品進度表英文版CONFIRMATIONToolStripMenuItem.Click
+        樣品進度表_英文版_.Close()
         樣品進度表_英文版_.用途 = Mid(CType(sender, ToolStripMenuItem).Text, Len("樣品進度表英文版") + 1)
         樣品進度表_英文版_.Show()
     End Sub

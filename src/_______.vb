@@ -442,6 +442,8 @@ Public Class 量產出貨明細表
             Exit Sub
         Else
             全域變數.PA = TextBox1.Text
+            ' An open order window reads PA only in Load, so it is closed first.
+            量產訂單明細表.Close()
             量產訂單明細表.Show()
             量產訂單明細表.WindowState = FormWindowState.Maximized
         End If

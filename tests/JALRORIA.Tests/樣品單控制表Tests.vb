@@ -46,7 +46,6 @@ Public Class 樣品單控制表Tests
     Public Sub MenuOpensTheOrdersOfAllOrOnePurpose()
         Dim form = Open()
         Assert.Equal({"S002", "S001"}, form.樣品單_dgv.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(0).Value)).ToArray())
-        CloseAll()
         form = Open(Forms.JALRORIA.樣品單控制表SHOWToolStripMenuItem)
         Assert.Equal({"S001"}, form.樣品單_dgv.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(0).Value)).ToArray())
     End Sub

@@ -52,6 +52,18 @@ Public Class 量產訂單明細表Tests
     End Sub
 
     <Fact>
+    Public Sub OpeningAnotherOrderReplacesTheOpenOne()
+        Exec("INSERT INTO 貨款匯入出款明細表 (貨款流水號, 資料流水號, 訂單流水號) VALUES (9, 9, N'OTHER'); UPDATE 訂單控制表 SET 明細建檔 = 1 WHERE 資料流水號 = 9")
+        Dim shown = Open().TextBox13.Text
+        Dim list = Forms.量產出貨明細表
+        Dim other = list.DataGridView1.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("訂單流水號").Value) <> shown)
+        ClickCell(list.DataGridView1, 1, other.Index)
+        list.Button30.PerformClick()
+        Assert.Equal(other.Cells("訂單流水號").Value, Forms.量產訂單明細表.TextBox13.Text)
+        Assert.Equal("", 全域變數.PA)
+    End Sub
+
+    <Fact>
     Public Sub SaveWritesHeaderLinesAndSizesAndKeepsBlankDatesEmpty()
         Dim form = Open()
         form.ComboBox4.SelectedItem = "AIR"
