@@ -403,7 +403,7 @@ Partial Public Class 量產訂單明細表
 
     End Sub
 
-    Private Sub PictureBox1_MouseUp(sender As Object, e As MouseEventArgs) Handles PictureBox1.MouseUp
+    Private Sub PictureBox1_MouseUp(sender As Object, e As MouseEventArgs) Handles PictureBox2.MouseUp
         ' Pan offset is the distance from press to release. For example, a press at X=100 and
         ' release at X=140 gives m_DeltaX = -40, so m_Leftx grows by 40.
         m_DeltaX = m_MousePosX - e.X
@@ -413,7 +413,7 @@ Partial Public Class 量產訂單明細表
         Picturemove(sender, e)
         Cursor = System.Windows.Forms.Cursors.Arrow
     End Sub
-    Private Sub PictureBox1_MouseDown(sender As Object, e As MouseEventArgs) Handles PictureBox1.MouseDown
+    Private Sub PictureBox1_MouseDown(sender As Object, e As MouseEventArgs) Handles PictureBox2.MouseDown
         Cursor = System.Windows.Forms.Cursors.Hand
         m_MousePosX = e.X
         m_MousePosY = e.Y

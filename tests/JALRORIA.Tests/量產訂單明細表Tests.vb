@@ -69,7 +69,6 @@ Public Class 量產訂單明細表Tests
         form.ComboBox4.SelectedItem = "AIR"
         form.DateTimePicker1.Format = DateTimePickerFormat.Custom
         form.DateTimePicker1.CustomFormat = " "
-        form.DateTimePicker6.Format = DateTimePickerFormat.Short
         form.DateTimePicker6.Value = New Date(2026, 7, 1)
         form.DataGridView3.Rows(1).Cells("備註").Value = "改"
         form.DataGridView1.Rows(0).Cells("4.5").Value = 11
@@ -97,6 +96,7 @@ Public Class 量產訂單明細表Tests
         Answering(Sub() form.Button6.PerformClick())
         Assert.Equal("V02", form.TextBox3.Text)
         Assert.True(form.GroupBox1.Visible)
+        Assert.Same(form.GroupBox1, form.GetChildAtPoint(form.GroupBox1.Location + New Size(5, 5)))
 
         Dim file = Path.Combine(全域變數.FTP實體位置, "attachments", "v02.png")
         Using picture As New Bitmap(8, 6)
@@ -121,8 +121,8 @@ Public Class 量產訂單明細表Tests
 
         form.Button20.PerformClick()
         form.Button11.PerformClick()
-        Raise(form.PictureBox1, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 100, 10, 0))
-        Raise(form.PictureBox1, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 140, 30, 0))
+        Raise(form.PictureBox2, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 100, 10, 0))
+        Raise(form.PictureBox2, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 140, 30, 0))
         Dim field = Function(name As String) GetType(Global.JALRORIA.量產訂單明細表).GetField(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(form)
         Assert.Equal({192, 20}, {field("m_Leftx"), field("m_Lefty")})
     End Sub
