@@ -229,9 +229,9 @@ Partial Public Class 樣品單控制表
         Me.Button18.Text = "顏色清單"
         Me.Button17.SetBounds(1400, 334, 140, 28)
         Me.Button17.Text = "供應商"
-        Me.Button25.SetBounds(1550, 334, 140, 28)
+        Me.Button25.SetBounds(1745, 678, 110, 26)
         Me.Button25.Text = "空白"
-        Me.Button24.SetBounds(1400, 366, 140, 28)
+        Me.Button24.SetBounds(1515, 678, 110, 26)
         Me.Button24.Text = "空白"
         Me.Button9.SetBounds(1400, 370, 110, 26)
         Me.Button5.SetBounds(1515, 370, 110, 26)
@@ -248,8 +248,8 @@ Partial Public Class 樣品單控制表
         Me.Button23.SetBounds(1400, 454, 110, 26)
         Me.GroupBox1.SetBounds(1515, 454, 110, 26)
         Me.Button26.SetBounds(1630, 454, 110, 26)
-        Me.DateTimePicker4.SetBounds(1745, 454, 110, 26)
-        Me.DateTimePicker5.SetBounds(1400, 482, 110, 26)
+        Me.DateTimePicker4.SetBounds(1400, 678, 110, 26)
+        Me.DateTimePicker5.SetBounds(1630, 678, 110, 26)
         Me.ComboBox9.SetBounds(1515, 482, 110, 26)
         Me.Label20.SetBounds(1630, 482, 110, 26)
         Me.Button27.SetBounds(1745, 482, 110, 26)

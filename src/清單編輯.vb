@@ -1,7 +1,8 @@
 Imports System.Data.SqlClient
 
 ''' <summary>
-''' A table shown in a grid; 存檔 writes the grid back with parameterised SQL. The list editors that
+''' A table shown in a grid that is not bound to it, since under Mono a bound grid throws on a typed
+''' new row; 存檔 writes the grid's rows back with parameterised SQL. The list editors that
 ''' 樣品單控制表 opens (清單修改, 部件清單控制表, FACTORY_資料管理, 供應商管理_製鞋樣品) are this form on
 ''' their own table.
 ''' </summary>
@@ -10,7 +11,6 @@ Public Class 清單編輯
 
     Friend WithEvents DataGridView1 As New DataGridView With {.Dock = DockStyle.Fill}
     Friend WithEvents Button1 As New Button With {.Text = "存檔", .Dock = DockStyle.Bottom, .Height = 32}
-    Private ReadOnly 資料 As New DataTable
     Private 表格 As String
     Private 欄位 As String()
     ''' <summary>When set, only the rows whose first column contains it are shown and saved.</summary>
@@ -37,12 +37,18 @@ Public Class 清單編輯
         Me.表格 = 表格
         Me.欄位 = 欄位
         Me.Text = 表格
-        資料.Clear()
-        資料.Columns.Clear()
+        Dim 資料 As New DataTable
         Using conn As New SqlConnection(ConString), da As New SqlDataAdapter(命令("SELECT [" & String.Join("], [", 欄位) & "] FROM [" & 表格 & "]" & 條件() & " ORDER BY [" & 欄位(0) & "]", conn))
             da.Fill(資料)
         End Using
-        DataGridView1.DataSource = 資料
+        DataGridView1.Rows.Clear()
+        DataGridView1.Columns.Clear()
+        For Each column As DataColumn In 資料.Columns
+            DataGridView1.Columns.Add(column.ColumnName, column.ColumnName)
+        Next
+        For Each row As DataRow In 資料.Rows
+            DataGridView1.Rows.Add(row.ItemArray)
+        Next
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
@@ -50,11 +56,11 @@ Public Class 清單編輯
         Using conn As New SqlConnection(ConString)
             conn.Open()
             命令("DELETE FROM [" & 表格 & "]" & 條件(), conn).ExecuteNonQuery()
-            For Each row As DataRow In 資料.Rows
-                If row.RowState = DataRowState.Deleted OrElse ("" & row(0)).Trim() = "" Then Continue For
+            For Each row As DataGridViewRow In DataGridView1.Rows
+                If row.IsNewRow OrElse ("" & row.Cells(0).Value).Trim() = "" Then Continue For
                 Dim insert As New SqlCommand("INSERT INTO [" & 表格 & "] ([" & String.Join("], [", 欄位) & "]) VALUES (@p" & String.Join(", @p", Enumerable.Range(0, 欄位.Length)) & ")", conn)
                 For i = 0 To 欄位.Length - 1
-                    insert.Parameters.AddWithValue("@p" & i, "" & row(i))
+                    insert.Parameters.AddWithValue("@p" & i, "" & row.Cells(i).Value)
                 Next
                 insert.ExecuteNonQuery()
             Next

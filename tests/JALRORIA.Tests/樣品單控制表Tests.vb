@@ -78,6 +78,7 @@ Public Class 樣品單控制表Tests
         Assert.Equal({"BOOT"}, Items(form.ComboBox5))
         form.Button4.PerformClick()
         Assert.Equal(DateTimePickerFormat.Custom, form.DateTimePicker1.Format)
+        Assert.Same(form.Button24, form.GetChildAtPoint(form.Button24.Location + New Size(5, 5)))
         form.DateTimePicker1.Value = New Date(2026, 9, 9)
         Assert.Equal(DateTimePickerFormat.Short, form.DateTimePicker1.Format)
     End Sub
@@ -85,17 +86,9 @@ Public Class 樣品單控制表Tests
     <Fact>
     Public Sub EditedListsReloadTheirPickers()
         Dim form = Open()
-        WhileOpen(Of Global.JALRORIA.清單修改)(Sub() form.Button2.PerformClick(),
-            Sub(editor)
-                CType(editor.DataGridView1.DataSource, DataTable).Rows.Add("2027SS")
-                editor.Button1.PerformClick()
-            End Sub)
-        Assert.Equal({"2027SS"}, Items(form.ComboBox7))
-        Assert.False(全域變數.季節清單修改)
-
         Dim factory = Forms.FACTORY_資料管理
         form.Button22.PerformClick()
-        CType(factory.DataGridView1.DataSource, DataTable).Rows.Add("新廠")
+        factory.DataGridView1.Rows.Add("新廠")
         factory.Button1.PerformClick()
         form.Button22.PerformClick()
         Assert.Equal({"新廠"}, Items(form.ComboBox8))
@@ -103,11 +96,30 @@ Public Class 樣品單控制表Tests
         Exec("INSERT INTO 廠商清單 VALUES (N'甲皮革', N'1'); INSERT INTO 廠商清單 VALUES (N'乙布料', N'2')")
         Dim suppliers = Forms.供應商管理_製鞋樣品
         form.Button17.PerformClick()
-        Dim rows = CType(suppliers.DataGridView1.DataSource, DataTable).Rows
-        Assert.Equal(2, rows.Count)
+        Dim rows = suppliers.DataGridView1.Rows
+        Assert.Equal(3, rows.Count)
         rows.Add("丙五金", "3")
         suppliers.Button1.PerformClick()
         Assert.Equal(3, Query("SELECT * FROM 廠商清單").Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub ASeasonTypedIntoTheEditorIsSavedAndOffered()
+        Dim form = Open()
+        WhileOpen(Of Global.JALRORIA.清單修改)(Sub() form.Button2.PerformClick(),
+            Sub(editor)
+                Dim grid = editor.DataGridView1
+                grid.Focus()
+                grid.CurrentCell = grid.Rows(grid.NewRowIndex).Cells(0)
+                grid.BeginEdit(True)
+                grid.EditingControl.Text = "2028SS"
+                grid.NotifyCurrentCellDirty(True)
+                GetType(DataGridView).GetMethod("ProcessDialogKey", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(grid, {Keys.Enter})
+                editor.Button1.PerformClick()
+                Assert.Equal({"2028SS"}, grid.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells(0).Value)).ToArray())
+            End Sub)
+        Assert.Equal({"2028SS"}, Items(form.ComboBox7))
+        Assert.False(全域變數.季節清單修改)
     End Sub
 
     <Fact>
