@@ -219,6 +219,13 @@ Public Class Worksheet
         Dim image As Image = Nothing
         Try
             image = Windows.Forms.Clipboard.GetImage()
+            If image Is Nothing Then
+                ' Mono's X11 clipboard gives no image back to the program that set it, but keeps
+                ' what SetDataObject stored in XplatUIX11's static Clipboard field.
+                Dim x11 = GetType(Windows.Forms.Form).Assembly.GetType("System.Windows.Forms.XplatUIX11")
+                Dim data = x11?.GetField("Clipboard", Global.System.Reflection.BindingFlags.Static Or Global.System.Reflection.BindingFlags.NonPublic)?.GetValue(Nothing)
+                If data IsNot Nothing Then image = data.GetType().GetMethod("GetImage")?.Invoke(data, Nothing)
+            End If
         Catch ex As Exception
         End Try
         Dim picture As New Picture(Me, ActiveRow, ActiveColumn, image)

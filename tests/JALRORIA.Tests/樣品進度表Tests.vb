@@ -50,6 +50,7 @@ Public Class 樣品進度表Tests
         Assert.Equal("UPPER", sheet.Cells(3, 8).Value)
         Assert.Equal({"S001", "1、鞋面 - PU-甲"}, {sheet.Cells(4, 2).Value, sheet.Cells(4, 8).Value})
         Assert.Equal({"3,4"}, sheet.PastedPictures.Select(Function(p) p.Column & "," & p.Row).ToArray())
+        Assert.Equal(New Size(6, 3), sheet.PastedPictures(0).Image.Size)
     End Sub
 
     <Fact>
