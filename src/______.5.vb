@@ -11,6 +11,16 @@ Partial Public Class 樣品單控制表
     Private Function SQL值(ByVal 值 As Object) As String
         Return ("" & 值).Replace("'", "''")
     End Function
+    ''' <summary>
+    ''' The remark that DataGridView5 holds for the line with this 項次, as an N'...' literal, so a
+    ''' sorted grid keeps each remark with its line; 備註 itself, unchanged, where it holds none.
+    ''' </summary>
+    Private Function 行備註(ByVal 項次 As Object) As String
+        For Each row As DataGridViewRow In DataGridView5.Rows
+            If Equals(row.Cells("項次").Value, 項次) Then Return "N'" & SQL值(row.Cells("備註").Value) & "'"
+        Next
+        Return "備註"
+    End Function
     Private Sub DataGridView1_CellClick(sender As System.Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles 樣品單_dgv.CellClick
         If e.RowIndex = -1 Then
             Exit Sub
@@ -317,7 +327,7 @@ Partial Public Class 樣品單控制表
                 conn.ConnectionString = ConString
                 conn.Open()
             End If
-            SQL1 = "UPDATE 樣品訂單清單 SET 顏色 = N'" & SQL值(DataGridView2.Rows(i).Cells("顏色").Value) & "',架號 = N'" & SQL值(DataGridView2.Rows(i).Cells("架號").Value) & "',數量 = N'" & SQL值(DataGridView2.Rows(i).Cells("數量").Value) & "',SIZE = N'" & SQL值(DataGridView2.Rows(i).Cells("SIZE").Value) & "',KEEP = N'" & SQL值(DataGridView2.Rows(i).Cells("KEEP").Value) & "', 借出者 = N'" & SQL值(DataGridView2.Rows(i).Cells("借出者").Value) & "',備註 = N'" & SQL值(DataGridView5.Rows(i).Cells("備註").Value) & "' 
+            SQL1 = "UPDATE 樣品訂單清單 SET 顏色 = N'" & SQL值(DataGridView2.Rows(i).Cells("顏色").Value) & "',架號 = N'" & SQL值(DataGridView2.Rows(i).Cells("架號").Value) & "',數量 = N'" & SQL值(DataGridView2.Rows(i).Cells("數量").Value) & "',SIZE = N'" & SQL值(DataGridView2.Rows(i).Cells("SIZE").Value) & "',KEEP = N'" & SQL值(DataGridView2.Rows(i).Cells("KEEP").Value) & "', 借出者 = N'" & SQL值(DataGridView2.Rows(i).Cells("借出者").Value) & "',備註 = " & 行備註(DataGridView2.Rows(i).Cells("項次").Value) & " 
                     WHERE (SO LIKE N'" & SQL值(TextBox1.Text) & "' AND 項次 LIKE N'" & SQL值(DataGridView2.Rows(i).Cells("項次").Value) & "' AND 版次 LIKE N'" & SQL值(DataGridView2.Rows(i).Cells("版次").Value) & "')"
             cmd.CommandText = SQL1
             cmd.ExecuteNonQuery()

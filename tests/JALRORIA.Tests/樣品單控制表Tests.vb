@@ -137,11 +137,13 @@ Public Class 樣品單控制表Tests
 
         form.DataGridView2.Rows(0).Cells("顏色").Value = "WHITE"
         form.DataGridView3.Rows(0).Cells("材料名稱").Value = "牛皮"
+        form.DataGridView2.Sort(form.DataGridView2.Columns("項次"), System.ComponentModel.ListSortDirection.Descending)
         form.Button7.PerformClick()
         Assert.Equal("WHITE", Query("SELECT 顏色 FROM 樣品訂單清單 WHERE 流水號 = 'SR0000000001'").Rows(0)(0))
+        Assert.Equal({"first", "second"}, Query("SELECT 備註 FROM 樣品訂單清單 WHERE SO = 'S001' AND 項次 < '03' ORDER BY 項次").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray())
         Assert.Equal(1, Query("SELECT * FROM 樣品訂單部件表 WHERE 材料名稱 = N'牛皮'").Rows.Count)
-        Assert.Equal({"01", "02", "03"}, form.DataGridView2.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("項次").Value)).ToArray())
-        Assert.Equal("SR0000000042", form.DataGridView2.Rows(2).Cells("流水號").Value)
+        Assert.Equal({"03", "02", "01"}, form.DataGridView2.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("項次").Value)).ToArray())
+        Assert.Equal("SR0000000042", form.DataGridView2.Rows(0).Cells("流水號").Value)
         Assert.Equal(2, Query("SELECT * FROM 樣品訂單部件表 WHERE 流水號 = 'SR0000000042'").Rows.Count)
     End Sub
 End Class
