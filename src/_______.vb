@@ -226,9 +226,9 @@ Public Class 量產出貨明細表
         '給變數賦值
         TextBox1.Text = DataGridView1.Item(1, e.RowIndex).Value.ToString '訂單流水號
         資料流水號_tb.Text = DataGridView1.Item("資料流水號", e.RowIndex).Value.ToString '選擇讀取訂單控制資料
-        ' The cell text is converted to Boolean, so the column must hold a value that converts,
-        ' such as True or False.
-        CheckBox1.Checked = DataGridView1.Item(16, e.RowIndex).Value.ToString '訂單明細建檔
+        ' The cell text is converted to Boolean. A row with no order-control record (the LEFT JOIN)
+        ' holds DBNull there and leaves the box unchecked.
+        CheckBox1.Checked = Not IsDBNull(DataGridView1.Item(16, e.RowIndex).Value) AndAlso DataGridView1.Item(16, e.RowIndex).Value.ToString '訂單明細建檔
         If IsDBNull(DataGridView1.Item("實際離廠日", e.RowIndex).Value) Then '顯示目前的實際離場記錄，若是空白則秀出當日日期
             實際離場_dtp.Value = Today
         Else
@@ -408,23 +408,24 @@ Public Class 量產出貨明細表
     ''' query sorts by order serial first, this separates orders.
     ''' </summary>
     Private Sub DataGridView1_RowPostPaint(ByVal sender As Object, ByVal e As DataGridViewRowPostPaintEventArgs) Handles DataGridView1.RowPostPaint
-        Dim aBrush As New Pen(Color.Blue, 2)
-        '最後一筆時會報錯,所以要屏蔽掉:
-        If e.RowIndex = DataGridView1.Rows.Count - 1 Then Exit Sub
+        Using aBrush As New Pen(Color.Blue, 2)
+            '最後一筆時會報錯,所以要屏蔽掉:
+            If e.RowIndex = DataGridView1.Rows.Count - 1 Then Exit Sub
 
-        '當前一行與下一行的Text值不一樣時才畫線:
-        If DataGridView1.Item(1, e.RowIndex).Value.ToString <> DataGridView1.Item(1, e.RowIndex + 1).Value.ToString Then
-            '開始畫線
-            Dim left1 As Integer = CInt(IIf(DataGridView1.RowHeadersVisible, DataGridView1.RowHeadersWidth, 0))
-            ' One pixel above the row's bottom edge, so the line stays inside this row's own paint
-            ' area.
-            Dim top1 As Integer = e.RowBounds.Top + e.RowBounds.Height - 1 '兩行之間的線
-            ' Row headers 5 px and visible columns 1500 px, scrolled 200 px: the line runs from
-            ' x=5 to x=1305.
-            Dim right1 As Integer = left1 + DataGridView1.Columns.GetColumnsWidth(DataGridViewElementStates.Visible) - DataGridView1.HorizontalScrollingOffset '設置線長
-            e.Graphics.DrawLine(aBrush, left1, top1, right1, top1)
-        Else
-        End If
+            '當前一行與下一行的Text值不一樣時才畫線:
+            If DataGridView1.Item(1, e.RowIndex).Value.ToString <> DataGridView1.Item(1, e.RowIndex + 1).Value.ToString Then
+                '開始畫線
+                Dim left1 As Integer = CInt(IIf(DataGridView1.RowHeadersVisible, DataGridView1.RowHeadersWidth, 0))
+                ' One pixel above the row's bottom edge, so the line stays inside this row's own paint
+                ' area.
+                Dim top1 As Integer = e.RowBounds.Top + e.RowBounds.Height - 1 '兩行之間的線
+                ' Row headers 5 px and visible columns 1500 px, scrolled 200 px: the line runs from
+                ' x=5 to x=1305.
+                Dim right1 As Integer = left1 + DataGridView1.Columns.GetColumnsWidth(DataGridViewElementStates.Visible) - DataGridView1.HorizontalScrollingOffset '設置線長
+                e.Graphics.DrawLine(aBrush, left1, top1, right1, top1)
+            Else
+            End If
+        End Using
     End Sub
 
     Private Sub Button9_Click(sender As Object, e As EventArgs) Handles Button9.Click
@@ -455,21 +456,21 @@ Public Class 量產出貨明細表
     End Sub
 
     Private Sub Button8_Click(sender As Object, e As EventArgs) Handles Button8.Click
-        ' RotateFlip changes the bitmap in place, so Refresh is needed to repaint. This needs an
-        ' image in PictureBox2, which is set only after a row with a matching report is clicked.
-        Me.PictureBox2.Image.RotateFlip(RotateFlipType.Rotate90FlipNone) '順時鐘90度旋轉
+        ' RotateFlip changes the bitmap in place, so Refresh is needed to repaint. PictureBox2 holds
+        ' an image only after a row with a matching report is clicked; until then nothing turns.
+        Me.PictureBox2.Image?.RotateFlip(RotateFlipType.Rotate90FlipNone) '順時鐘90度旋轉
         Me.PictureBox2.Refresh()
         Me.PictureBox2.SizeMode = PictureBoxSizeMode.Zoom
     End Sub
 
     Private Sub Button7_Click(sender As Object, e As EventArgs) Handles Button7.Click
-        Me.PictureBox2.Image.RotateFlip(RotateFlipType.Rotate270FlipNone) '逆時鐘90度旋轉
+        Me.PictureBox2.Image?.RotateFlip(RotateFlipType.Rotate270FlipNone) '逆時鐘90度旋轉
         Me.PictureBox2.Refresh()
         Me.PictureBox2.SizeMode = PictureBoxSizeMode.Zoom
     End Sub
 
     Private Sub Button6_Click(sender As Object, e As EventArgs) Handles Button6.Click
-        Me.PictureBox2.Image.RotateFlip(RotateFlipType.RotateNoneFlipX) '水平翻轉
+        Me.PictureBox2.Image?.RotateFlip(RotateFlipType.RotateNoneFlipX) '水平翻轉
         Me.PictureBox2.Refresh()
         Me.PictureBox2.SizeMode = PictureBoxSizeMode.Zoom
     End Sub
@@ -477,7 +478,7 @@ Public Class 量產出貨明細表
     Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click
         ' Rotating 180° and then flipping on X gives the same result as a flip on Y, a vertical
         ' flip.
-        Me.PictureBox2.Image.RotateFlip(RotateFlipType.Rotate180FlipX) '垂直翻轉
+        Me.PictureBox2.Image?.RotateFlip(RotateFlipType.Rotate180FlipX) '垂直翻轉
         Me.PictureBox2.Refresh()
         Me.PictureBox2.SizeMode = PictureBoxSizeMode.Zoom
     End Sub

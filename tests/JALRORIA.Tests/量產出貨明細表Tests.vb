@@ -86,7 +86,10 @@ Public Class 量產出貨明細表Tests
         Exec("INSERT INTO 鞋型圖片資料庫 (形體號, 類別, 圖片) VALUES (N'ST-1', N'照片', @p)", "@p", Png(30, 20))
         Exec("INSERT INTO 鞋樣素描圖控制表 (型體編號, 圖片) VALUES (N'ST-1', @p)", "@p", Png(5, 5))
         Exec("INSERT INTO 驗貨報告圖庫 VALUES (N'R1', @p)", "@p", Png(10, 40))
+        Exec("INSERT INTO 貨款匯入出款明細表 (貨款流水號, 資料流水號, 訂單流水號) VALUES (4, 4, N'A00')")
         Dim form = Open()
+        form.Button8.PerformClick()
+        Assert.Null(form.PictureBox2.Image)
         ClickCell(form.DataGridView1, 1, 1)
         Assert.Equal("A01", form.TextBox1.Text)
         Assert.Equal("1", form.資料流水號_tb.Text)
@@ -106,6 +109,12 @@ Public Class 量產出貨明細表Tests
         AddHandler big.Shown, Sub() big.Close()
         form.Button20.PerformClick()
         Assert.Equal(New Size(10, 40), big.PictureBox1.Image.Size)
+
+        ' A shipment with no order-control record (the LEFT JOIN) has no 明細建檔.
+        ClickCell(form.DataGridView1, 1, 2)
+        Assert.Equal("A00", form.TextBox1.Text)
+        Assert.False(form.CheckBox1.Checked)
+        Assert.False(form.Button30.Enabled)
     End Sub
 
     <Fact>
