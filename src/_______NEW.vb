@@ -77,10 +77,13 @@ Partial Public Class 列印_樣品單_NEW
         cmd.Connection = conn
         cmd.CommandText = SQL1
         dr = cmd.ExecuteReader
-        ' Only the first matching row is read.
+        ' Only the first matching row is read; with none, both cells stay empty.
         If dr.Read = True Then
             AAA1 = dr.Item("中皮")
             AAA2 = dr.Item("結構")
+        Else
+            AAA1 = ""
+            AAA2 = ""
         End If
         conn.Close()
         ' Column A of row 13 repeats the lookup key, and B and D hold the two looked-up fields.
@@ -99,6 +102,8 @@ Partial Public Class 列印_樣品單_NEW
         dr = cmd.ExecuteReader
         If dr.Read = True Then
             AAA1 = dr.Item("做法")
+        Else
+            AAA1 = ""
         End If
         conn.Close()
         xlSheet.Cells(14, 1) = "中底 : " & DataGridView1.Rows(0).Cells("中底").Value

@@ -69,6 +69,7 @@ Public Class 列印Tests
 
     <Fact>
     Public Sub NewLayoutPrintsTitleColourwaysMaterialsRemarksAndPicture()
+        Exec("DELETE FROM 中底做法")
         SampleOrder().Button29.PerformClick()
         Dim print = Forms.列印_樣品單_NEW
         print.Button1.PerformClick()
@@ -76,6 +77,7 @@ Public Class 列印Tests
         Assert.Equal("TRIAL SAMPLE ORDER (試穿樣品單)", xl.Cells(1, 4).Value)
         Assert.Equal("L1/M2", xl.Cells(12, 2).Value)
         Assert.Equal("中皮甲", xl.Cells(13, 2).Value)
+        Assert.Equal("", xl.Cells(14, 2).Value)
         Assert.Equal({"BLACK", "RED"}, {xl.Cells(16, 2).Value, xl.Cells(16, 3).Value})
         Assert.Equal("鞋面", xl.Cells(19, 1).Value)
         Assert.Equal("PU-RED", xl.Cells(19, 3).Value)
