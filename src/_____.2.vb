@@ -71,11 +71,11 @@ Partial Public Class 樣品進度表
                             DataGridView1.Rows(AB).Cells("LINING").Value = CStr(aa) & "、" & DataGridView4.Rows(I).Cells("部件").Value & " - " & DataGridView4.Rows(I).Cells("備註").Value
                         ElseIf DataGridView4.Rows(I).Cells("材料名稱").Value.ToString = "" And DataGridView4.Rows(I).Cells("材料說明").Value.ToString = "" And DataGridView4.Rows(I).Cells("備註").Value.ToString = "" And DataGridView4.Rows(I).Cells("廠商").Value.ToString <> "" Then
                             DataGridView1.Rows(AB).Cells("LINING").Value = CStr(aa) & "、" & DataGridView4.Rows(I).Cells("部件").Value & " - " & DataGridView4.Rows(I).Cells("廠商").Value
+                        Else
+                            Continue For
                         End If
-                        ' This runs even when no branch matched, so a material with all four
-                        ' fields empty still uses up a number. If that happens on the first match,
-                        ' LINING stays empty, and the next material is appended behind the
-                        ' line-break prefix as item 2.
+                        ' This runs only after a branch wrote a line: a material with all four
+                        ' fields empty is left out above and uses up no number.
                         aa = aa + 1
                     Else
                         ' These fifteen branches use the same field-combination rules as the
@@ -113,10 +113,11 @@ Partial Public Class 樣品進度表
                             DataGridView1.Rows(AB).Cells("LINING").Value = DataGridView1.Rows(AB).Cells("LINING").Value & " " & vbCrLf & " " & CStr(aa) & "、" & DataGridView4.Rows(I).Cells("部件").Value & " - " & DataGridView4.Rows(I).Cells("備註").Value
                         ElseIf DataGridView4.Rows(I).Cells("材料名稱").Value.ToString = "" And DataGridView4.Rows(I).Cells("材料說明").Value.ToString = "" And DataGridView4.Rows(I).Cells("備註").Value.ToString = "" And DataGridView4.Rows(I).Cells("廠商").Value.ToString <> "" Then
                             DataGridView1.Rows(AB).Cells("LINING").Value = DataGridView1.Rows(AB).Cells("LINING").Value & " " & vbCrLf & " " & CStr(aa) & "、" & DataGridView4.Rows(I).Cells("部件").Value & " - " & DataGridView4.Rows(I).Cells("廠商").Value
+                        Else
+                            Continue For
                         End If
                         ' This is incremented under the same conditions as for the first match, so
-                        ' numbering stays consecutive only while every matched material has at
-                        ' least one of the four fields filled.
+                        ' numbering stays consecutive.
                         aa = aa + 1
                     End If
                 End If

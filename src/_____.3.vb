@@ -64,10 +64,11 @@ Partial Public Class 樣品進度表
                             DataGridView1.Rows(i).Cells("BUCKLE").Value = cn & "、" & DataGridView5.Rows(rr).Cells("部件").Value & " - " & DataGridView5.Rows(rr).Cells("備註").Value
                         ElseIf DataGridView5.Rows(rr).Cells("材料名稱").Value.ToString = "" And DataGridView5.Rows(rr).Cells("材料說明").Value.ToString = "" And DataGridView5.Rows(rr).Cells("備註").Value.ToString = "" And DataGridView5.Rows(rr).Cells("廠商").Value.ToString <> "" Then
                             DataGridView1.Rows(i).Cells("BUCKLE").Value = cn & "、" & DataGridView5.Rows(rr).Cells("部件").Value & " - " & DataGridView5.Rows(rr).Cells("廠商").Value
+                        Else
+                            Continue For
                         End If
-                        ' The number is used up even when all four fields are blank and nothing is
-                        ' written. The next entry then goes through the append branch and starts
-                        ' the cell with " " and a newline.
+                        ' The number is used up only when a line was written: a row with all four
+                        ' fields blank is left out above.
                         cn = cn + 1
                     Else
                         ' These branches mirror the first-match ones above. The only difference is
@@ -105,9 +106,10 @@ Partial Public Class 樣品進度表
                             DataGridView1.Rows(i).Cells("BUCKLE").Value = DataGridView1.Rows(i).Cells("BUCKLE").Value & " " & vbNewLine & " " & cn & "、" & DataGridView5.Rows(rr).Cells("部件").Value & " - " & DataGridView5.Rows(rr).Cells("備註").Value
                         ElseIf DataGridView5.Rows(rr).Cells("材料名稱").Value.ToString = "" And DataGridView5.Rows(rr).Cells("材料說明").Value.ToString = "" And DataGridView5.Rows(rr).Cells("備註").Value.ToString = "" And DataGridView5.Rows(rr).Cells("廠商").Value.ToString <> "" Then
                             DataGridView1.Rows(i).Cells("BUCKLE").Value = DataGridView1.Rows(i).Cells("BUCKLE").Value & " " & vbNewLine & " " & cn & "、" & DataGridView5.Rows(rr).Cells("部件").Value & " - " & DataGridView5.Rows(rr).Cells("廠商").Value
+                        Else
+                            Continue For
                         End If
-                        ' This increments after every match, including all-blank rows, so printed
-                        ' numbers can skip, as in 1 then 3.
+                        ' This increments after every written line, so printed numbers don't skip.
                         cn = cn + 1
                     End If
                 End If

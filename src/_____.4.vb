@@ -21,7 +21,7 @@ Partial Public Class 樣品進度表
             ' have all four fields empty, shows no text left from an earlier run.
             DataGridView1.Rows(ix).Cells("SOCK LINING").Value = ""
 
-            ' Numbering restarts at 1 for each sample row and advances once per matching
+            ' Numbering restarts at 1 for each sample row and advances once per written
             ' DataGridView6 row, in that grid's row order. Re-sorting DataGridView6 therefore
             ' renumbers the lines.
             Dim 計 As Integer = 1
@@ -37,9 +37,8 @@ Partial Public Class 樣品進度表
                         ' joined by "-", after 部件 and " - ". For 部件 "A", 材料名稱 "B" and 備註 "C" with
                         ' the others empty, the line is "1、A - B-C". A DBNull cell reads as ""
                         ' through ToString, but a cell whose Value is Nothing makes ToString
-                        ' throw. When all four are empty no branch runs: nothing is written but 計
-                        ' still advances, so the next line takes the following number and, if this
-                        ' was the first match, the text begins with the separator.
+                        ' throw. When all four are empty no branch runs: nothing is written and 計
+                        ' stays, so the next line takes this number.
                         If DataGridView6.Rows(y).Cells("材料名稱").Value.ToString <> "" And DataGridView6.Rows(y).Cells("材料說明").Value.ToString <> "" And DataGridView6.Rows(y).Cells("備註").Value.ToString <> "" And DataGridView6.Rows(y).Cells("廠商").Value.ToString <> "" Then
                             DataGridView1.Rows(ix).Cells("SOCK LINING").Value = 計 & "、" & DataGridView6.Rows(y).Cells("部件").Value & " - " & DataGridView6.Rows(y).Cells("材料名稱").Value & "-" & DataGridView6.Rows(y).Cells("材料說明").Value & "-" & DataGridView6.Rows(y).Cells("備註").Value & "-" & DataGridView6.Rows(y).Cells("廠商").Value
 
@@ -84,7 +83,10 @@ Partial Public Class 樣品進度表
 
                         ElseIf DataGridView6.Rows(y).Cells("材料名稱").Value.ToString = "" And DataGridView6.Rows(y).Cells("材料說明").Value.ToString = "" And DataGridView6.Rows(y).Cells("備註").Value.ToString = "" And DataGridView6.Rows(y).Cells("廠商").Value.ToString <> "" Then
                             DataGridView1.Rows(ix).Cells("SOCK LINING").Value = 計 & "、" & DataGridView6.Rows(y).Cells("部件").Value & " - " & DataGridView6.Rows(y).Cells("廠商").Value
+                        Else
+                            Continue For
                         End If
+                        ' A part with all four fields empty is left out above and uses up no number.
                         計 = 計 + 1
                     Else
 
@@ -136,6 +138,8 @@ Partial Public Class 樣品進度表
 
                         ElseIf DataGridView6.Rows(y).Cells("材料名稱").Value.ToString = "" And DataGridView6.Rows(y).Cells("材料說明").Value.ToString = "" And DataGridView6.Rows(y).Cells("備註").Value.ToString = "" And DataGridView6.Rows(y).Cells("廠商").Value.ToString <> "" Then
                             DataGridView1.Rows(ix).Cells("SOCK LINING").Value = DataGridView1.Rows(ix).Cells("SOCK LINING").Value & " " & vbNewLine & " " & 計 & "、" & DataGridView6.Rows(y).Cells("部件").Value & " - " & DataGridView6.Rows(y).Cells("廠商").Value
+                        Else
+                            Continue For
                         End If
                         計 = 計 + 1
                     End If

@@ -110,12 +110,12 @@ Partial Public Class 樣品進度表
                                DataGridView7.Rows(k).Cells("備註").Value.ToString = "" And
                                DataGridView7.Rows(k).Cells("廠商").Value.ToString <> "" Then
                             DataGridView1.Rows(i).Cells("BOTTOM").Value = CStr(j) & "、" & DataGridView7.Rows(k).Cells("部件").Value & " - " & DataGridView7.Rows(k).Cells("廠商").Value
+                        Else
+                            Continue For
                         End If
-                        ' j goes up even when the row matched no branch because all four fields
-                        ' were empty. Nothing was written for such a row, so the next matching row
-                        ' skips a number, and because j is now above 1 it goes to the append
-                        ' branch. If the first match is all empty, BOTTOM is still "" and the text
-                        ' starts with the " " & newline & " " separator, then "2、".
+                        ' j goes up only after a branch wrote a line. A row with all four fields
+                        ' empty is left out above, so it skips no number, and while BOTTOM is still
+                        ' "" the next matching row goes to the first-line branch.
                         j = j + 1
 
                     Else
@@ -203,6 +203,8 @@ Partial Public Class 樣品進度表
                                DataGridView7.Rows(k).Cells("備註").Value.ToString = "" And
                                DataGridView7.Rows(k).Cells("廠商").Value.ToString <> "" Then
                             DataGridView1.Rows(i).Cells("BOTTOM").Value = DataGridView1.Rows(i).Cells("BOTTOM").Value & " " & vbNewLine & " " & j & "、" & DataGridView7.Rows(k).Cells("部件").Value & " - " & DataGridView7.Rows(k).Cells("廠商").Value
+                        Else
+                            Continue For
                         End If
 
                         j = j + 1

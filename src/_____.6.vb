@@ -85,10 +85,11 @@ Partial Public Class 樣品進度表
 
                         ElseIf DataGridView8.Rows(k).Cells("材料名稱").Value.ToString = "" And DataGridView8.Rows(k).Cells("材料說明").Value.ToString = "" And DataGridView8.Rows(k).Cells("備註").Value.ToString = "" And DataGridView8.Rows(k).Cells("廠商").Value.ToString <> "" Then
                             DataGridView1.Rows(i).Cells("OTHER").Value = counter & "、" & DataGridView8.Rows(k).Cells("部件").Value & " - " & DataGridView8.Rows(k).Cells("廠商").Value
+                        Else
+                            Continue For
                         End If
-                        ' This runs even when no branch matched, so an entry with all four fields
-                        ' empty still uses up a number. With that entry first, the cell stays "",
-                        ' the next entry gets 2, and it is appended after a leading " " & vbCrLf.
+                        ' This runs only after a branch wrote a line: an entry with all four fields
+                        ' empty is left out above and uses up no number.
                         counter = counter + 1
                     Else
                         ' Later entries go on a new line. Each one is added as " " & vbCrLf & " "
@@ -140,9 +141,11 @@ Partial Public Class 樣品進度表
                             DataGridView1.Rows(i).Cells("OTHER").Value = DataGridView1.Rows(i).Cells("OTHER").Value & " " & vbCrLf & " " & counter & "、" & DataGridView8.Rows(k).Cells("部件").Value & " - " & DataGridView8.Rows(k).Cells("材料說明").Value
 
 
+                        Else
+                            Continue For
                         End If
-                        ' Like the first-entry case, the count goes up even when all four fields
-                        ' are empty and nothing was appended, which leaves a gap in the numbering.
+                        ' Like the first-entry case, the count goes up only when a line was
+                        ' appended, so the numbering has no gaps.
                         counter = counter + 1
                     End If
                 End If

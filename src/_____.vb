@@ -28,10 +28,8 @@ Partial Public Class 樣品進度表
                 ' The two grids are linked only by 流水號. Every DataGridView3 row with an equal
                 ' value is added to this order's list.
                 If DataGridView1.Rows(行).Cells("流水號").Value = DataGridView3.Rows(行2).Cells("流水號").Value Then
-                    ' The first match overwrites UPPER, and later matches append to it. Because 料號
-                    ' is raised even when nothing is written, a first match with all four fields
-                    ' empty leaves UPPER empty. The next match then takes the append branch with
-                    ' number 2.
+                    ' The first written match overwrites UPPER, and later matches append to it. A
+                    ' match with all four fields empty writes nothing and leaves 料號 as it is.
                     If 料號 = 1 Then
 
 
@@ -77,8 +75,7 @@ Partial Public Class 樣品進度表
 
                         ElseIf DataGridView3.Rows(行2).Cells("材料名稱").Value.ToString <> "" And DataGridView3.Rows(行2).Cells("材料說明").Value.ToString = "" And DataGridView3.Rows(行2).Cells("備註").Value.ToString = "" And DataGridView3.Rows(行2).Cells("廠商").Value.ToString = "" Then
                             ' When all four fields are empty no branch matches and nothing is
-                            ' written. 料號 is still raised below, so the next written entry skips a
-                            ' number.
+                            ' written. Continue For then skips raising 料號, so no number is lost.
                             DataGridView1.Rows(行).Cells("UPPER").Value = 料號 & "、" & DataGridView3.Rows(行2).Cells("部件").Value & " - " & DataGridView3.Rows(行2).Cells("材料名稱").Value
 
                         ElseIf DataGridView3.Rows(行2).Cells("材料名稱").Value.ToString = "" And DataGridView3.Rows(行2).Cells("材料說明").Value.ToString <> "" And DataGridView3.Rows(行2).Cells("備註").Value.ToString = "" And DataGridView3.Rows(行2).Cells("廠商").Value.ToString = "" Then
@@ -90,8 +87,11 @@ Partial Public Class 樣品進度表
                         ElseIf DataGridView3.Rows(行2).Cells("材料名稱").Value.ToString = "" And DataGridView3.Rows(行2).Cells("材料說明").Value.ToString = "" And DataGridView3.Rows(行2).Cells("備註").Value.ToString = "" And DataGridView3.Rows(行2).Cells("廠商").Value.ToString <> "" Then
                             DataGridView1.Rows(行).Cells("UPPER").Value = 料號 & "、" & DataGridView3.Rows(行2).Cells("部件").Value & " - " & DataGridView3.Rows(行2).Cells("廠商").Value
 
+                        Else
+                            Continue For
                         End If
 
+                        ' A part with all four fields empty is left out above and uses up no number.
                         料號 = 料號 + 1
                     Else
 
@@ -146,6 +146,8 @@ Partial Public Class 樣品進度表
                         ElseIf DataGridView3.Rows(行2).Cells("材料名稱").Value.ToString = "" And DataGridView3.Rows(行2).Cells("材料說明").Value.ToString = "" And DataGridView3.Rows(行2).Cells("備註").Value.ToString = "" And DataGridView3.Rows(行2).Cells("廠商").Value.ToString <> "" Then
                             DataGridView1.Rows(行).Cells("UPPER").Value = DataGridView1.Rows(行).Cells("UPPER").Value & " " & vbCrLf & " " & 料號 & "、" & DataGridView3.Rows(行2).Cells("部件").Value & " - " & DataGridView3.Rows(行2).Cells("廠商").Value
 
+                        Else
+                            Continue For
                         End If
                         料號 = 料號 + 1
                     End If

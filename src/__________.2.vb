@@ -67,9 +67,12 @@ Partial Public Class 樣品進度表_英文版_
                             DataGridView1.Rows(i).Cells("LINING").Value = XX & "、" & DataGridView4.Rows(j).Cells("部件").Value & " - " & DataGridView4.Rows(j).Cells("備註").Value
                         ElseIf (DataGridView4.Rows(j).Cells("材料名稱").Value.ToString) = "" And (DataGridView4.Rows(j).Cells("材料說明").Value.ToString) = "" And (DataGridView4.Rows(j).Cells("備註").Value.ToString) = "" And (DataGridView4.Rows(j).Cells("廠商").Value.ToString) <> "" Then
                             DataGridView1.Rows(i).Cells("LINING").Value = XX & "、" & DataGridView4.Rows(j).Cells("部件").Value & " - " & DataGridView4.Rows(j).Cells("廠商").Value
+                        Else
+                            Continue For
                         End If
-                        ' XX goes up once for each matched part of this sample, so the next part
-                        ' gets the next number.
+                        ' XX goes up once for each matched part of this sample that wrote a line,
+                        ' so the next part gets the next number; a part with all four fields empty
+                        ' is left out above.
                         XX = XX + 1
 
                     Else
@@ -108,6 +111,8 @@ Partial Public Class 樣品進度表_英文版_
                             DataGridView1.Rows(i).Cells("LINING").Value = DataGridView1.Rows(i).Cells("LINING").Value & " " & vbCrLf & " " & XX & "、" & DataGridView4.Rows(j).Cells("部件").Value & " - " & DataGridView4.Rows(j).Cells("備註").Value
                         ElseIf (DataGridView4.Rows(j).Cells("材料名稱").Value.ToString) = "" And (DataGridView4.Rows(j).Cells("材料說明").Value.ToString) = "" And (DataGridView4.Rows(j).Cells("備註").Value.ToString) = "" And (DataGridView4.Rows(j).Cells("廠商").Value.ToString) <> "" Then
                             DataGridView1.Rows(i).Cells("LINING").Value = DataGridView1.Rows(i).Cells("LINING").Value & " " & vbCrLf & " " & XX & "、" & DataGridView4.Rows(j).Cells("部件").Value & " - " & DataGridView4.Rows(j).Cells("廠商").Value
+                        Else
+                            Continue For
                         End If
                         ' This is the same count as in the first-entry block, so numbering
                         ' continues 2, 3, 4 and so on.

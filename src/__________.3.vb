@@ -107,11 +107,11 @@ Partial Public Class 樣品進度表_英文版_
                             DataGridView5.Rows(y).Cells("備註").Value.ToString = "" And
                             Not DataGridView5.Rows(y).Cells("廠商").Value.ToString = "" Then
                             Me.DataGridView1.Rows(x).Cells("BUCKLE").Value = "" & b & "、" & DataGridView5.Rows(y).Cells("部件").Value & " - " & DataGridView5.Rows(y).Cells("廠商").Value
+                        Else
+                            Continue For
                         End If
-                        ' b advances for every matched row, including one where all four fields
-                        ' are empty and no branch wrote anything. That number is then not shown.
-                        ' If such a row is the first match, the next match takes the append path
-                        ' onto the cleared cell, so the text starts with " " & vbCrLf.
+                        ' b advances only for a matched row that wrote a line; one where all four
+                        ' fields are empty is left out above and uses up no number.
                         b = b + 1
                     Else
                         ' Same fifteen combinations as above. The only difference is that the new
@@ -194,8 +194,10 @@ Partial Public Class 樣品進度表_英文版_
                             DataGridView5.Rows(y).Cells("備註").Value.ToString = "" And
                             Not DataGridView5.Rows(y).Cells("廠商").Value.ToString = "" Then
                             Me.DataGridView1.Rows(x).Cells("BUCKLE").Value = "" & Me.DataGridView1.Rows(x).Cells("BUCKLE").Value & " " & vbCrLf & " " & b & "、" & DataGridView5.Rows(y).Cells("部件").Value & " - " & DataGridView5.Rows(y).Cells("廠商").Value
+                        Else
+                            Continue For
                         End If
-                        ' As on the first match, b advances even when nothing was appended.
+                        ' As on the first match, b advances only when a line was appended.
                         b = b + 1
                     End If
                 End If

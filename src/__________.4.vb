@@ -28,9 +28,7 @@ Partial Public Class 樣品進度表_英文版_
                 If DataGridView1.Rows(b).Cells("流水號").Value = DataGridView6.Rows(i).Cells("流水號").Value Then
 
                     ' The branches cover every mix of the four fields except all four empty. Such
-                    ' a row writes nothing, but a still advances. The next item is then numbered
-                    ' one higher, and if it was the first match, the cell later starts with " " &
-                    ' vbCrLf & " ".
+                    ' a row writes nothing and leaves a as it is, so the next item takes its number.
                     If a = 1 Then
                         ' Each field is tested through .Value.ToString, so a DBNull cell counts as
                         ' empty, while a cell whose Value is Nothing throws. And evaluates every
@@ -69,9 +67,11 @@ Partial Public Class 樣品進度表_英文版_
                             DataGridView1.Rows(b).Cells("SOCK LINING").Value = a & "、" & DataGridView6.Rows(i).Cells("部件").Value & " - " & DataGridView6.Rows(i).Cells("備註").Value
                         ElseIf DataGridView6.Rows(i).Cells("材料名稱").Value.ToString = "" And DataGridView6.Rows(i).Cells("材料說明").Value.ToString = "" And DataGridView6.Rows(i).Cells("備註").Value.ToString = "" And DataGridView6.Rows(i).Cells("廠商").Value.ToString <> "" Then
                             DataGridView1.Rows(b).Cells("SOCK LINING").Value = a & "、" & DataGridView6.Rows(i).Cells("部件").Value & " - " & DataGridView6.Rows(i).Cells("廠商").Value
+                        Else
+                            Continue For
                         End If
-                        ' a counts matched rows, not written items, so it advances even when the
-                        ' row produced no text.
+                        ' a counts written items: a row with all four fields empty is left out
+                        ' above and does not advance it.
                         a = a + 1
                     Else
                         If DataGridView6.Rows(i).Cells("材料名稱").Value.ToString <> "" And DataGridView6.Rows(i).Cells("材料說明").Value.ToString <> "" And DataGridView6.Rows(i).Cells("備註").Value.ToString <> "" And DataGridView6.Rows(i).Cells("廠商").Value.ToString <> "" Then
@@ -109,9 +109,10 @@ Partial Public Class 樣品進度表_英文版_
                             DataGridView1.Rows(b).Cells("SOCK LINING").Value = DataGridView1.Rows(b).Cells("SOCK LINING").Value & " " & vbCrLf & " " & a & "、" & DataGridView6.Rows(i).Cells("部件").Value & " - " & DataGridView6.Rows(i).Cells("備註").Value
                         ElseIf DataGridView6.Rows(i).Cells("材料名稱").Value.ToString = "" And DataGridView6.Rows(i).Cells("材料說明").Value.ToString = "" And DataGridView6.Rows(i).Cells("備註").Value.ToString = "" And DataGridView6.Rows(i).Cells("廠商").Value.ToString <> "" Then
                             DataGridView1.Rows(b).Cells("SOCK LINING").Value = DataGridView1.Rows(b).Cells("SOCK LINING").Value & " " & vbCrLf & " " & a & "、" & DataGridView6.Rows(i).Cells("部件").Value & " - " & DataGridView6.Rows(i).Cells("廠商").Value
+                        Else
+                            Continue For
                         End If
-                        ' As with the first item, the number advances whether or not any text was
-                        ' appended.
+                        ' As with the first item, the number advances only when text was appended.
                         a = a + 1
                     End If
                 End If

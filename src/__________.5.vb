@@ -23,11 +23,9 @@ Partial Public Class 樣品進度表_英文版_
             ' listed twice.
             For O As Integer = 0 To DataGridView7.Rows.Count - 1
                 If DataGridView1.Rows(I).Cells("流水號").Value = DataGridView7.Rows(O).Cells("流水號").Value Then
-                    ' Number is one more than the count of parts matched so far, not the row index
-                    ' in DataGridView7. Only the first match assigns and replaces the cell, and
-                    ' every later match appends. If the first matched part has all four fields
-                    ' empty, the cell stays empty and the next part is appended to it, so the text
-                    ' starts with a space and a line break.
+                    ' Number is one more than the count of parts written so far, not the row index
+                    ' in DataGridView7. Only the first written match replaces the cell, and every
+                    ' later one appends. A part with all four fields empty writes nothing.
                     If Number = 1 Then
                         ' The fifteen branches cover every combination of the four fields in which
                         ' at least one is filled. The combinations are mutually exclusive, so
@@ -125,11 +123,11 @@ Partial Public Class 樣品進度表_英文版_
                            DataGridView7.Rows(O).Cells("廠商").Value.ToString <> "" Then
                             DataGridView1.Rows(I).Cells("BOTTOM").Value = Number & "、" & DataGridView7.Rows(O).Cells("部件").Value & " - " & DataGridView7.Rows(O).Cells("廠商").Value
 
+                        Else
+                            Continue For
                         End If
-                        ' Number advances even when none of the fifteen branches matched, which
-                        ' happens only when all four fields are empty. Such a part writes nothing
-                        ' but still uses up its number, so the next written line skips one, for
-                        ' example 1 then 3.
+                        ' None of the fifteen branches matches only when all four fields are
+                        ' empty. Such a part is left out above and uses up no number.
                         Number += 1
                     Else
                         ' These are the same fifteen combinations and line formats as the
@@ -231,9 +229,11 @@ Partial Public Class 樣品進度表_英文版_
                            DataGridView7.Rows(O).Cells("廠商").Value.ToString <> "" Then
                             DataGridView1.Rows(I).Cells("BOTTOM").Value = DataGridView1.Rows(I).Cells("BOTTOM").Value & " " & vbCrLf & " " & Number & "、" & DataGridView7.Rows(O).Cells("部件").Value & " - " & DataGridView7.Rows(O).Cells("廠商").Value
 
+                        Else
+                            Continue For
                         End If
-                        ' As in the first-part branch, a part with all four fields empty still
-                        ' advances the number.
+                        ' As in the first-part branch, a part with all four fields empty does not
+                        ' advance the number.
                         Number += 1
                     End If
                 End If

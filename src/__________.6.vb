@@ -90,11 +90,11 @@ Partial Public Class 樣品進度表_英文版_
 
                         ElseIf DataGridView8.Rows(INDEX2).Cells("材料名稱").Value.ToString = "" And DataGridView8.Rows(INDEX2).Cells("材料說明").Value.ToString = "" And DataGridView8.Rows(INDEX2).Cells("備註").Value.ToString = "" And DataGridView8.Rows(INDEX2).Cells("廠商").Value.ToString <> "" Then
                             DataGridView1.Rows(INDEX1).Cells("OTHER").Value = CType(aclass, String) & "、" & DataGridView8.Rows(INDEX2).Cells("部件").Value & " - " & DataGridView8.Rows(INDEX2).Cells("廠商").Value
+                        Else
+                            Continue For
                         End If
-                        ' The counter advances even when all four fields are empty and no branch
-                        ' wrote anything. In that case the matched row adds no text but still uses
-                        ' up a number. If that happens on the first match, the next entry goes
-                        ' through the append path with the cell still empty.
+                        ' The counter advances only after a branch wrote a line. A matched row with
+                        ' all four fields empty is left out above and uses up no number.
                         aclass = aclass + 1
 
                     Else
@@ -149,9 +149,11 @@ Partial Public Class 樣品進度表_英文版_
 
                         ElseIf DataGridView8.Rows(INDEX2).Cells("材料名稱").Value.ToString = "" And DataGridView8.Rows(INDEX2).Cells("材料說明").Value.ToString = "" And DataGridView8.Rows(INDEX2).Cells("備註").Value.ToString = "" And DataGridView8.Rows(INDEX2).Cells("廠商").Value.ToString <> "" Then
                             DataGridView1.Rows(INDEX1).Cells("OTHER").Value = DataGridView1.Rows(INDEX1).Cells("OTHER").Value & " " & vbCrLf & " " & CType(aclass, String) & "、" & DataGridView8.Rows(INDEX2).Cells("部件").Value & " - " & DataGridView8.Rows(INDEX2).Cells("廠商").Value
+                        Else
+                            Continue For
                         End If
-                        ' This runs once per matched DataGridView8 row, so the next appended entry
-                        ' gets the following number whether or not text was added.
+                        ' This runs once per appended entry, so the next one gets the following
+                        ' number.
                         aclass = aclass + 1
                     End If
 

@@ -61,9 +61,12 @@ Partial Public Class 樣品進度表_英文版_
                             DataGridView1.Rows(R).Cells("UPPER").Value = Item & "、" & DataGridView3.Rows(LL).Cells("部件").Value & " - " & DataGridView3.Rows(LL).Cells("備註").Value
                         ElseIf DataGridView3.Rows(LL).Cells("材料名稱").Value.ToString = "" And DataGridView3.Rows(LL).Cells("材料說明").Value.ToString = "" And DataGridView3.Rows(LL).Cells("備註").Value.ToString = "" And DataGridView3.Rows(LL).Cells("廠商").Value.ToString <> "" Then
                             DataGridView1.Rows(R).Cells("UPPER").Value = Item & "、" & DataGridView3.Rows(LL).Cells("部件").Value & " - " & DataGridView3.Rows(LL).Cells("廠商").Value
+                        Else
+                            Continue For
                         End If
-                        ' Item goes up once for each detail row whose 流水號 matches, so the numbers
-                        ' follow the order of the rows in DataGridView3.
+                        ' Item goes up once for each matching detail row that wrote a line, so the
+                        ' numbers follow the order of the rows in DataGridView3; a row with all four
+                        ' fields empty is left out above.
                         Item = Item + 1
                     Else
                         ' Matches after the first append to the cell instead of replacing it. Each
@@ -102,6 +105,8 @@ Partial Public Class 樣品進度表_英文版_
                             DataGridView1.Rows(R).Cells("UPPER").Value = DataGridView1.Rows(R).Cells("UPPER").Value & " " + vbCrLf & " " & Item & "、" & DataGridView3.Rows(LL).Cells("部件").Value & " - " & DataGridView3.Rows(LL).Cells("備註").Value
                         ElseIf DataGridView3.Rows(LL).Cells("材料名稱").Value.ToString = "" And DataGridView3.Rows(LL).Cells("材料說明").Value.ToString = "" And DataGridView3.Rows(LL).Cells("備註").Value.ToString = "" And DataGridView3.Rows(LL).Cells("廠商").Value.ToString <> "" Then
                             DataGridView1.Rows(R).Cells("UPPER").Value = DataGridView1.Rows(R).Cells("UPPER").Value & " " + vbCrLf & " " & Item & "、" & DataGridView3.Rows(LL).Cells("部件").Value & " - " & DataGridView3.Rows(LL).Cells("廠商").Value
+                        Else
+                            Continue For
                         End If
                         Item = Item + 1
                     End If

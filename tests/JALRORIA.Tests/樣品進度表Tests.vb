@@ -12,8 +12,9 @@ Public Class 樣品進度表Tests
         Next
         Exec("INSERT INTO 樣品訂單控制表 (SO, 型體號碼, 狀態, 版次) VALUES (N'S001', N'ST-1', N'SALES', N'01'); INSERT INTO 樣品訂單控制表 (SO, 型體號碼, 狀態, 版次) VALUES (N'S002', N'ST-2', N'SHOW', N'01')")
         Exec("INSERT INTO 樣品訂單清單 (SO, 項次, 顏色, 流水號, 版次) VALUES (N'S001', N'01', N'BLACK', N'SR1', N'01'); INSERT INTO 樣品訂單清單 (SO, 項次, 顏色, 流水號, 版次) VALUES (N'S002', N'01', N'RED', N'SR2', N'01')")
-        Exec("INSERT INTO 部件清單 VALUES (N'鞋面', N'A'); INSERT INTO 部件清單 VALUES (N'襯裡', N'A'); INSERT INTO 部件清單 VALUES (N'大底', N'E')")
-        For Each part In {({"1", "鞋面", "PU", "", "", "甲"}), ({"2", "襯裡", "", "", "", ""}), ({"3", "大底", "EVA", "黑", "", ""})}
+        Exec("INSERT INTO 部件清單 VALUES (N'鞋面', N'A'); INSERT INTO 部件清單 VALUES (N'襯裡', N'A'); INSERT INTO 部件清單 VALUES (N'大底', N'E'); INSERT INTO 部件清單 VALUES (N'中底', N'E'); INSERT INTO 部件清單 VALUES (N'鞋跟', N'E')")
+        ' A part with all four material fields empty, first or later among its class, is left out and takes no number.
+        For Each part In {({"0", "襯裡", "", "", "", ""}), ({"1", "鞋面", "PU", "", "", "甲"}), ({"3", "大底", "EVA", "黑", "", ""}), ({"4", "中底", "", "", "", ""}), ({"5", "鞋跟", "", "", "", "乙"})}
             Exec("INSERT INTO 樣品訂單部件表 (SO, 項次, 部件, 材料名稱, 材料說明, 備註, 廠商, 版次, 流水號) VALUES (N'S001', @i, @p, @n, @d, @r, @v, N'01', N'SR1')",
                  "@i", part(0), "@p", part(1), "@n", part(2), "@d", part(3), "@r", part(4), "@v", part(5))
         Next
@@ -35,7 +36,7 @@ Public Class 樣品進度表Tests
         Assert.Equal(1, form.DataGridView1.Rows.Count)
         Dim row = form.DataGridView1.Rows(0)
         Assert.Equal("1、鞋面 - PU-甲", row.Cells("UPPER").Value)
-        Assert.Equal("1、大底 - EVA-黑", row.Cells("BOTTOM").Value)
+        Assert.Equal("1、大底 - EVA-黑 " & vbCrLf & " 2、鞋跟 - 乙", row.Cells("BOTTOM").Value)
         Assert.Equal("", row.Cells("LINING").Value)
         Assert.Equal(0, Forms.JALRORIA.ToolStripProgressBar1.Value)
     End Sub
@@ -59,6 +60,7 @@ Public Class 樣品進度表Tests
         Forms.JALRORIA.樣品進度表英文版SALESToolStripMenuItem.PerformClick()
         Dim form = Forms.樣品進度表_英文版_
         Assert.Equal("1、鞋面 - PU-甲", form.DataGridView1.Rows(0).Cells("UPPER").Value)
+        Assert.Equal("1、大底 - EVA-黑 " & vbCrLf & " 2、鞋跟 - 乙", form.DataGridView1.Rows(0).Cells("BOTTOM").Value)
         form.Button1.PerformClick()
         Dim sheet As Microsoft.Office.Interop.Excel.Worksheet = ExcelOf(form).ActiveSheet
         Assert.Equal("S001", sheet.Cells(4, 2).Value)
