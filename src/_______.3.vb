@@ -168,6 +168,7 @@ Partial Public Class 列印_預告訂單
         myExcel.ActiveSheet.Pictures.Paste.Select()
         ' Height is in points: 79 points is about 2.8 cm.
         myExcel.Selection.ShapeRange.Height = 79
+        b.Dispose()
     End Sub
     Private Sub HH(ByVal myExcel As Microsoft.Office.Interop.Excel.Application, ByVal xlSheet As Microsoft.Office.Interop.Excel.Worksheet)
         Dim b As New Bitmap(PictureBox1.Image)
@@ -178,6 +179,7 @@ Partial Public Class 列印_預告訂單
         xlSheet.Range(AA).Select()
         myExcel.ActiveSheet.Pictures.Paste.Select()
         myExcel.Selection.ShapeRange.Height = 59
+        b.Dispose()
     End Sub
 
     Private Sub CheckBox3_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox3.Click

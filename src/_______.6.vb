@@ -448,6 +448,7 @@ Partial Public Class 量產訂單明細表
         g = PictureBox2.CreateGraphics
 
         g.DrawImage(gh, New Rectangle(0, 0, CInt(gh.Width * 1.01), CInt(gh.Height * 1.01)))
+        g.Dispose()
     End Sub
 
     Private Sub Button11_Click(sender As Object, e As EventArgs) Handles Button11.Click

@@ -197,44 +197,46 @@ Partial Public Class 訂單價格利潤明細表
 
     Private Sub DataGridView1_RowPostPaint(sender As Object, e As DataGridViewRowPostPaintEventArgs) Handles 清單1_dgv.RowPostPaint
 
-        Dim pn As New Pen(Color.Blue, 2)
+        Using pn As New Pen(Color.Blue, 2)
 
-        ' The last row has no next row to compare with, so it gets no line.
-        If e.RowIndex = 清單1_dgv.Rows.Count - 1 Then Exit Sub
+            ' The last row has no next row to compare with, so it gets no line.
+            If e.RowIndex = 清單1_dgv.Rows.Count - 1 Then Exit Sub
 
-        ' Draws a line under a row when column 2 differs from the next row, marking where one
-        ' group ends and the next starts; this needs the rows sorted by that column.
-        If 清單1_dgv.Item(2, e.RowIndex).Value.ToString <> 清單1_dgv.Item(2, e.RowIndex + 1).Value.ToString Then
-            Dim rowheaderwidth As Integer = IIf(清單1_dgv.RowHeadersVisible, 清單1_dgv.RowHeadersWidth, 0)
-            ' Bottom pixel row of the current row, so the line sits on the border between the two
-            ' rows.
-            Dim y As Integer = e.RowBounds.Top + e.RowBounds.Height - 1
-            ' Ends the line at the right edge of the visible columns, shifted by the scroll
-            ' offset; e.g. header 40, columns 600, scrolled 100 gives a line from 40 to 540.
-            Dim x2 As Integer = rowheaderwidth + 清單1_dgv.Columns.GetColumnsWidth(DataGridViewElementStates.Visible) - 清單1_dgv.HorizontalScrollingOffset
-            e.Graphics.DrawLine(pn, rowheaderwidth, y, x2, y)
-        Else
+            ' Draws a line under a row when column 2 differs from the next row, marking where one
+            ' group ends and the next starts; this needs the rows sorted by that column.
+            If 清單1_dgv.Item(2, e.RowIndex).Value.ToString <> 清單1_dgv.Item(2, e.RowIndex + 1).Value.ToString Then
+                Dim rowheaderwidth As Integer = IIf(清單1_dgv.RowHeadersVisible, 清單1_dgv.RowHeadersWidth, 0)
+                ' Bottom pixel row of the current row, so the line sits on the border between the two
+                ' rows.
+                Dim y As Integer = e.RowBounds.Top + e.RowBounds.Height - 1
+                ' Ends the line at the right edge of the visible columns, shifted by the scroll
+                ' offset; e.g. header 40, columns 600, scrolled 100 gives a line from 40 to 540.
+                Dim x2 As Integer = rowheaderwidth + 清單1_dgv.Columns.GetColumnsWidth(DataGridViewElementStates.Visible) - 清單1_dgv.HorizontalScrollingOffset
+                e.Graphics.DrawLine(pn, rowheaderwidth, y, x2, y)
+            Else
 
-        End If
+            End If
+        End Using
 
 
     End Sub
 
     Private Sub DataGridView3_RowPostPaint(sender As Object, e As DataGridViewRowPostPaintEventArgs) Handles 清單2_dgv.RowPostPaint
 
-        Dim pn As New Pen(Color.Blue, 2)
+        Using pn As New Pen(Color.Blue, 2)
 
-        If e.RowIndex = 清單2_dgv.Rows.Count - 1 Then Exit Sub
+            If e.RowIndex = 清單2_dgv.Rows.Count - 1 Then Exit Sub
 
-        ' Same group-boundary line as for 清單1_dgv, keyed on column 2 of this grid.
-        If 清單2_dgv.Item(2, e.RowIndex).Value.ToString <> 清單2_dgv.Item(2, e.RowIndex + 1).Value.ToString Then
-            Dim rowheaderwidth As Integer = IIf(清單2_dgv.RowHeadersVisible, 清單2_dgv.RowHeadersWidth, 0)
-            Dim y As Integer = e.RowBounds.Top + e.RowBounds.Height - 1
-            Dim x2 As Integer = rowheaderwidth + 清單2_dgv.Columns.GetColumnsWidth(DataGridViewElementStates.Visible) - 清單2_dgv.HorizontalScrollingOffset
-            e.Graphics.DrawLine(pn, rowheaderwidth, y, x2, y)
-        Else
+            ' Same group-boundary line as for 清單1_dgv, keyed on column 2 of this grid.
+            If 清單2_dgv.Item(2, e.RowIndex).Value.ToString <> 清單2_dgv.Item(2, e.RowIndex + 1).Value.ToString Then
+                Dim rowheaderwidth As Integer = IIf(清單2_dgv.RowHeadersVisible, 清單2_dgv.RowHeadersWidth, 0)
+                Dim y As Integer = e.RowBounds.Top + e.RowBounds.Height - 1
+                Dim x2 As Integer = rowheaderwidth + 清單2_dgv.Columns.GetColumnsWidth(DataGridViewElementStates.Visible) - 清單2_dgv.HorizontalScrollingOffset
+                e.Graphics.DrawLine(pn, rowheaderwidth, y, x2, y)
+            Else
 
-        End If
+            End If
+        End Using
 
     End Sub
 

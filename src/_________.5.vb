@@ -115,9 +115,9 @@ Partial Public Class 訂單價格利潤明細表
                     cmd.ExecuteNonQuery()
                     conn.Close()
 
-                    ' This shows position on a 0 to 100 scale, reaching 100.0% on the last row.
-                    ' For example, with 5 rows, i = 2 gives 2 / 4 * 100 = 50.0%.
-                    TextBox18.Text = Format(Val(((i / (清單1_dgv.Rows.Count - 1)) * 100)), "#,##0.0") & "%"
+                    ' This shows the share of rows saved, reaching 100.0% on the last row.
+                    ' For example, with 5 rows, i = 2 gives 3 / 5 * 100 = 60.0%.
+                    TextBox18.Text = Format(Val((((i + 1) / 清單1_dgv.Rows.Count) * 100)), "#,##0.0") & "%"
 
                 Next i
                 ' 最終數 accumulates across calls to 進度條, so it is reset here for the next save.
@@ -197,7 +197,7 @@ Partial Public Class 訂單價格利潤明細表
                     cmd.ExecuteNonQuery()
                     conn.Close()
 
-                    TextBox18.Text = Format(Val(((j / (清單2_dgv.Rows.Count - 1)) * 100)), "#,##0.0") & "%"
+                    TextBox18.Text = Format(Val((((j + 1) / 清單2_dgv.Rows.Count) * 100)), "#,##0.0") & "%"
 
 
                 Next j

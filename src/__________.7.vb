@@ -46,8 +46,8 @@ Partial Class 樣品進度表_英文版_
         ' text can span several lines inside it.
         myExcel.Selection.RowHeight = 90
         With myExcel.Selection
-            ' xlBoth justifies the text. Columns given their own alignment below replace it with
-            ' centring.
+            ' xlBoth has the value 1 of General alignment: text to the left, numbers to the
+            ' right. Columns given their own alignment below replace it with centring.
             .HorizontalAlignment = Excel.Constants.xlBoth
             .VerticalAlignment = Excel.Constants.xlCenter
             .WrapText = True
