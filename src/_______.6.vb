@@ -422,7 +422,9 @@ Partial Public Class 量產訂單明細表
     Private Sub Picturemove(sender As Object, e As MouseEventArgs)
         ' Draws on the control surface only, so the pan is lost on the next repaint and
         ' PictureBox2.Image keeps its original pixels. The Clear wipes the previous frame first;
-        ' without it a dragged image leaves a trail.
+        ' without it a dragged image leaves a trail. Before an attachment is shown there is
+        ' nothing to move.
+        If PictureBox2.Image Is Nothing Then Exit Sub
         Dim g As System.Drawing.Graphics
         Dim B As System.Drawing.Bitmap
         '沒有必要再重新加載原始圖片了,只要用一個中間變量保存一下就行 
@@ -443,6 +445,7 @@ Partial Public Class 量產訂單明細表
         ' from the unchanged Image, repeated clicks do not compound. Refresh discards the drawing.
         Dim gh As Drawing.Image
         gh = PictureBox2.Image
+        If gh Is Nothing Then Exit Sub
         Dim g As Graphics
 
         g = PictureBox2.CreateGraphics
@@ -457,27 +460,27 @@ Partial Public Class 量產訂單明細表
 
     Private Sub Button25_Click(sender As Object, e As EventArgs) Handles Button25.Click
         ' RotateFlip changes the Image in place without the PictureBox noticing, so Refresh is
-        ' needed to repaint it.
-        PictureBox2.Image.RotateFlip(RotateFlipType.Rotate90FlipNone) '此處為旋轉90度
+        ' needed to repaint it. Before an attachment is shown there is nothing to turn.
+        PictureBox2.Image?.RotateFlip(RotateFlipType.Rotate90FlipNone) '此處為旋轉90度
         PictureBox2.Refresh()
         PictureBox2.SizeMode = PictureBoxSizeMode.Zoom
     End Sub
 
     Private Sub Button24_Click(sender As Object, e As EventArgs) Handles Button24.Click
-        PictureBox2.Image.RotateFlip(RotateFlipType.Rotate270FlipNone)
+        PictureBox2.Image?.RotateFlip(RotateFlipType.Rotate270FlipNone)
         PictureBox2.Refresh()
         PictureBox2.SizeMode = PictureBoxSizeMode.Zoom
     End Sub
 
     Private Sub Button23_Click(sender As Object, e As EventArgs) Handles Button23.Click
-        PictureBox2.Image.RotateFlip(RotateFlipType.RotateNoneFlipX)
+        PictureBox2.Image?.RotateFlip(RotateFlipType.RotateNoneFlipX)
         PictureBox2.Refresh()
         PictureBox2.SizeMode = PictureBoxSizeMode.Zoom
     End Sub
 
     Private Sub Button21_Click(sender As Object, e As EventArgs) Handles Button21.Click
         ' Rotating 180° and flipping on X gives the same result as a vertical flip.
-        PictureBox2.Image.RotateFlip(RotateFlipType.Rotate180FlipX)
+        PictureBox2.Image?.RotateFlip(RotateFlipType.Rotate180FlipX)
         PictureBox2.Refresh()
         PictureBox2.SizeMode = PictureBoxSizeMode.Zoom
     End Sub

@@ -49,6 +49,12 @@ Public Class 量產訂單明細表Tests
         Assert.Equal(2, form.DataGridView1.Rows.Count)
         Assert.Equal(7, form.DataGridView1.Rows(1).Cells("14").Value)
         Assert.Equal("V01", form.DataGridView2.Rows(0).Cells(0).Value)
+
+        ' No attachment is shown yet: turning, enlarging and dragging the empty picture do nothing.
+        form.Button25.PerformClick()
+        form.Button20.PerformClick()
+        Raise(form.PictureBox2, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 140, 30, 0))
+        Assert.Null(form.PictureBox2.Image)
     End Sub
 
     <Fact>
