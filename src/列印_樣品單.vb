@@ -34,7 +34,7 @@ Partial Public Class 列印_樣品單
         xlApp = CreateObject("Excel.Application")
         xlBook = xlApp.Workbooks.Add()
         xlApp.Visible = True
-        xlSheet = NewMethod(xlBook)
+        xlSheet = 新增工作表(xlBook)
         xlSheet.Activate()
 
         conn.ConnectionString = ConString
@@ -82,14 +82,14 @@ Partial Public Class 列印_樣品單
         End While
         conn.Close()
         cmd.Parameters.Clear()
-        ' EE borders rows 13 + N9 to 17 + N11, the last line.
+        ' 明細外框 borders rows 13 + N9 to 17 + N11, the last line.
         N11 = N9 + 行 - 4
 
-        EE(xlApp, xlSheet)
-        FF(xlApp, xlSheet)
+        明細外框(xlApp, xlSheet)
+        版面設定(xlApp, xlSheet)
         If PictureBox1.Image IsNot Nothing Then
-            If CheckBox1.Checked Then GG(xlApp, xlSheet)
-            If CheckBox2.Checked Then HH(xlApp, xlSheet)
+            If CheckBox1.Checked Then 表頭貼圖(xlApp, xlSheet)
+            If CheckBox2.Checked Then 明細貼圖(xlApp, xlSheet)
         End If
         xlSheet.Range("A1").Select()
     End Sub

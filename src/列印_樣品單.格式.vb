@@ -10,15 +10,11 @@ Partial Public Class 列印_樣品單
     Dim xlSheet As Microsoft.Office.Interop.Excel.Worksheet
     Dim N11 As Integer
     Dim N9 As Integer
-    Private Sub EE(ByVal myExcel As Microsoft.Office.Interop.Excel.Application, ByVal xlSheet As Microsoft.Office.Interop.Excel.Worksheet)
-
-        Dim Xx As String
+    Private Sub 明細外框(ByVal myExcel As Microsoft.Office.Interop.Excel.Application, ByVal xlSheet As Microsoft.Office.Interop.Excel.Worksheet)
 
         ' With N9 = 2 and N11 = 5 this gives "A15:AH22". Only the outer edges get a medium line;
         ' inner borders are left as they are.
-        Xx = "A" & CStr(13 + N9) & ":AH" & CStr(17 + N11)
-
-        xlSheet.Range(Xx).Select()
+        xlSheet.Range("A" & 13 + N9 & ":AH" & 17 + N11).Select()
         With myExcel.Selection.Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlDiagonalDown)
             .LineStyle = Microsoft.Office.Interop.Excel.Constants.xlNone
         End With
@@ -50,7 +46,7 @@ Partial Public Class 列印_樣品單
             .Weight = Microsoft.Office.Interop.Excel.XlBorderWeight.xlMedium
         End With
     End Sub
-    Private Sub FF(ByVal myExcel As Microsoft.Office.Interop.Excel.Application, ByVal xlSheet As Microsoft.Office.Interop.Excel.Worksheet)
+    Private Sub 版面設定(ByVal myExcel As Microsoft.Office.Interop.Excel.Application, ByVal xlSheet As Microsoft.Office.Interop.Excel.Worksheet)
 
         xlSheet.Columns("A:AH").Select()
         ' Print area is whole columns A to AH, so the row count follows the filled data; together
@@ -120,30 +116,26 @@ Partial Public Class 列印_樣品單
         myExcel.Application.PrintCommunication = True
 
     End Sub
-    Private Sub GG(ByVal myExcel As Microsoft.Office.Interop.Excel.Application, ByVal xlSheet As Microsoft.Office.Interop.Excel.Worksheet)
+    Private Sub 表頭貼圖(ByVal myExcel As Microsoft.Office.Interop.Excel.Application, ByVal xlSheet As Microsoft.Office.Interop.Excel.Worksheet)
 
 
-        Dim Xx As String
         ' Overwrites the user's clipboard. Paste goes to the active cell, so the target cell must
         ' be selected first.
         Clipboard.SetDataObject(PictureBox1.Image)
 
-        Xx = "AB5"
-        xlSheet.Range(Xx).Select()
+        xlSheet.Range("AB5").Select()
 
         myExcel.ActiveSheet.Pictures.Paste.Select()
         myExcel.Selection.ShapeRange.Height = 79  '圖片大小
 
     End Sub
-    Private Sub HH(ByVal myExcel As Microsoft.Office.Interop.Excel.Application, ByVal xlSheet As Microsoft.Office.Interop.Excel.Worksheet)
+    Private Sub 明細貼圖(ByVal myExcel As Microsoft.Office.Interop.Excel.Application, ByVal xlSheet As Microsoft.Office.Interop.Excel.Worksheet)
 
 
-        Dim Xx As String
         Clipboard.SetDataObject(PictureBox1.Image)
 
         ' With N9 = 0 the picture lands at AB13, the first row of the item table.
-        Xx = "AB" & N9 + 13
-        xlSheet.Range(Xx).Select()
+        xlSheet.Range("AB" & N9 + 13).Select()
 
         myExcel.ActiveSheet.Pictures.Paste.Select()
         myExcel.Selection.ShapeRange.Height = 59  '圖片大小

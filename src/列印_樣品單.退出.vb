@@ -13,9 +13,8 @@ Partial Public Class 列印_樣品單
         Me.Close()
     End Sub
 
-    Private Shared Function NewMethod(xlBook As Excel.Workbook) As Excel.Worksheet
-        ' Missing.Value keeps Excel's defaults for Before, After, Count and Type, adding one
-        ' worksheet ahead of the active sheet.
-        Return CType(xlBook.Worksheets.Add(System.Reflection.Missing.Value, System.Reflection.Missing.Value, System.Reflection.Missing.Value, System.Reflection.Missing.Value), Excel.Worksheet)
+    Private Shared Function 新增工作表(xlBook As Excel.Workbook) As Excel.Worksheet
+        ' With no arguments, Excel adds one worksheet ahead of the active sheet.
+        Return xlBook.Worksheets.Add()
     End Function
 End Class

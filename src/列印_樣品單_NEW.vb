@@ -72,8 +72,8 @@ Partial Public Class 列印_樣品單_NEW
         xlSheet.Range("A1").Select()
     End Sub
 
-    ''' <summary>Pastes the style picture at E5, as GG does on the other forms.</summary>
-    Private Sub AA(ByVal myExcel As Excel.Application, ByVal xlSheet As Excel.Worksheet)
+    ''' <summary>Pastes the style picture at E5, as 表頭貼圖 does on the other forms.</summary>
+    Private Sub 表頭貼圖(ByVal myExcel As Excel.Application, ByVal xlSheet As Excel.Worksheet)
         Clipboard.SetDataObject(PictureBox1.Image)
         xlSheet.Range("E5").Select()
         myExcel.ActiveSheet.Pictures.Paste.Select()
@@ -81,7 +81,7 @@ Partial Public Class 列印_樣品單_NEW
     End Sub
 
     ''' <summary>The part block: labels in column A, rows 16 to 19 + N1, bordered.</summary>
-    Private Sub BB(ByVal myExcel As Excel.Application, ByVal xlSheet As Excel.Worksheet)
+    Private Sub 部件格式(ByVal myExcel As Excel.Application, ByVal xlSheet As Excel.Worksheet)
         xlSheet.Range("A16:F" & 19 + N1).Select()
         Excel格式.外框(myExcel)
         xlSheet.Columns("A").Select()
@@ -89,7 +89,7 @@ Partial Public Class 列印_樣品單_NEW
     End Sub
 
     ''' <summary>The colourway columns B to F: wide, wrapped and centred.</summary>
-    Private Sub CC(ByVal myExcel As Excel.Application, ByVal xlSheet As Excel.Worksheet)
+    Private Sub 顏色欄格式(ByVal myExcel As Excel.Application, ByVal xlSheet As Excel.Worksheet)
         xlSheet.Columns("B:F").Select()
         myExcel.Selection.ColumnWidth = 27
         With myExcel.Selection
@@ -99,13 +99,13 @@ Partial Public Class 列印_樣品單_NEW
     End Sub
 
     ''' <summary>The remarks block, rows 20 + N1 down to N5, bordered.</summary>
-    Private Sub DD(ByVal myExcel As Excel.Application, ByVal xlSheet As Excel.Worksheet)
+    Private Sub 備註外框(ByVal myExcel As Excel.Application, ByVal xlSheet As Excel.Worksheet)
         xlSheet.Range("A" & N1 + 20 & ":F" & Math.Max(N5, N1 + 20)).Select()
         Excel格式.外框(myExcel)
     End Sub
 
     ''' <summary>Page setup: columns A to F on one page wide, rows 1 to 15 repeated on every page.</summary>
-    Private Sub FF(ByVal myExcel As Excel.Application, ByVal xlSheet As Excel.Worksheet)
+    Private Sub 版面設定(ByVal myExcel As Excel.Application, ByVal xlSheet As Excel.Worksheet)
         myExcel.ActiveSheet.PageSetup.PrintArea = "$A:$F"
         myExcel.Application.PrintCommunication = False
         With myExcel.ActiveSheet.PageSetup

@@ -221,13 +221,13 @@ Partial Public Class 列印_樣品單_NEW
             End If
         End If
         PictureBox1.SizeMode = PictureBoxSizeMode.Zoom
-        ' Polls up to 21 times, 100 ms apart (about 2.1 s on the UI thread), for a picture. AA is
+        ' Polls up to 21 times, 100 ms apart (about 2.1 s on the UI thread), for a picture. 表頭貼圖 is
         ' called at most once.
         For I As Integer = 0 To 20
             If PictureBox1.Image Is Nothing = True Then
                 Threading.Thread.Sleep(100)
             Else
-                AA(xlApp, xlSheet)
+                表頭貼圖(xlApp, xlSheet)
                 I = 20
             End If
         Next
@@ -248,9 +248,9 @@ Partial Public Class 列印_樣品單_NEW
             N1 = I
         Next
 
-        ' BB and CC run after the part labels are written and N1 is set.
-        BB(xlApp, xlSheet)
-        CC(xlApp, xlSheet)
+        ' 部件格式 and 顏色欄格式 run after the part labels are written and N1 is set.
+        部件格式(xlApp, xlSheet)
+        顏色欄格式(xlApp, xlSheet)
 
         ' N3 clamps N2 to the last row index of DataGridView2. For example, N2 = 3 with only 2
         ' colourways gives N3 = 1.
@@ -383,8 +383,8 @@ Partial Public Class 列印_樣品單_NEW
             N5 = N1 + 20 + I
         Next
         '**********************************************************************
-        FF(xlApp, xlSheet)
-        DD(xlApp, xlSheet)
+        版面設定(xlApp, xlSheet)
+        備註外框(xlApp, xlSheet)
     End Sub
 
 End Class

@@ -16,13 +16,11 @@ Partial Public Class 列印_預告訂單
 
     Dim xlSheet As Microsoft.Office.Interop.Excel.Worksheet
 
-    Private Sub EE(ByVal myExcel As Microsoft.Office.Interop.Excel.Application, ByVal xlSheet As Microsoft.Office.Interop.Excel.Worksheet)
+    Private Sub 明細外框(ByVal myExcel As Microsoft.Office.Interop.Excel.Application, ByVal xlSheet As Microsoft.Office.Interop.Excel.Worksheet)
 
-        Dim AA As String
         ' + binds tighter than &, so each row number is summed before the address is joined; with
         ' N9 = 2 and N11 = 5 this gives "A16:AH23".
-        AA = "A" & 14 + N9 & ":AH" & 18 + N11
-        xlSheet.Range(AA).Select()
+        xlSheet.Range("A" & 14 + N9 & ":AH" & 18 + N11).Select()
         ' Only the outer edges of the range get medium borders; lines inside the range are left as
         ' they were.
         myExcel.Selection.Borders(Excel.XlBordersIndex.xlDiagonalDown).LineStyle = Microsoft.Office.Interop.Excel.Constants.xlNone
@@ -56,7 +54,7 @@ Partial Public Class 列印_預告訂單
             .Weight = Excel.XlBorderWeight.xlMedium
         End With
     End Sub
-    Private Sub FF(ByVal myExcel As Microsoft.Office.Interop.Excel.Application, ByVal xlSheet As Microsoft.Office.Interop.Excel.Worksheet)
+    Private Sub 版面設定(ByVal myExcel As Microsoft.Office.Interop.Excel.Application, ByVal xlSheet As Microsoft.Office.Interop.Excel.Worksheet)
         xlSheet.Columns("A:AH").Select()
 
         myExcel.ActiveSheet.PageSetup.PrintArea = "$A:$AH"
@@ -157,29 +155,21 @@ Partial Public Class 列印_預告訂單
         End With
         myExcel.Application.PrintCommunication = True
     End Sub
-    Private Sub GG(ByVal myExcel As Microsoft.Office.Interop.Excel.Application, ByVal xlSheet As Microsoft.Office.Interop.Excel.Worksheet)
-        Dim b As New Bitmap(PictureBox1.Image)
+    Private Sub 表頭貼圖(ByVal myExcel As Microsoft.Office.Interop.Excel.Application, ByVal xlSheet As Microsoft.Office.Interop.Excel.Worksheet)
         ' This replaces whatever was on the clipboard, and the paste below takes the image from
         ' it.
         Clipboard.SetDataObject(PictureBox1.Image)
-        Dim AA As String
-        AA = "AB5"
-        xlSheet.Range(AA).Select()
+        xlSheet.Range("AB5").Select()
         myExcel.ActiveSheet.Pictures.Paste.Select()
         ' Height is in points: 79 points is about 2.8 cm.
         myExcel.Selection.ShapeRange.Height = 79
-        b.Dispose()
     End Sub
-    Private Sub HH(ByVal myExcel As Microsoft.Office.Interop.Excel.Application, ByVal xlSheet As Microsoft.Office.Interop.Excel.Worksheet)
-        Dim b As New Bitmap(PictureBox1.Image)
+    Private Sub 明細貼圖(ByVal myExcel As Microsoft.Office.Interop.Excel.Application, ByVal xlSheet As Microsoft.Office.Interop.Excel.Worksheet)
         Clipboard.SetDataObject(PictureBox1.Image)
-        Dim AA As String
-        ' Same row as the top edge of the bordered range drawn by EE.
-        AA = "AB" & N9 + 14
-        xlSheet.Range(AA).Select()
+        ' Same row as the top edge of the bordered range drawn by 明細外框.
+        xlSheet.Range("AB" & N9 + 14).Select()
         myExcel.ActiveSheet.Pictures.Paste.Select()
         myExcel.Selection.ShapeRange.Height = 59
-        b.Dispose()
     End Sub
 
     Private Sub CheckBox3_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox3.Click

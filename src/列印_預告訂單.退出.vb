@@ -15,7 +15,7 @@ Partial Public Class 列印_預告訂單
         Me.Close()
 
     End Sub
-    Private Shared Function NewMethod(xlBook As Microsoft.Office.Interop.Excel.Workbook) As Worksheet
+    Private Shared Function 新增工作表(xlBook As Microsoft.Office.Interop.Excel.Workbook) As Worksheet
         ' With no arguments, Excel inserts the new sheet before the active one.
         Return xlBook.Worksheets.Add
     End Function

@@ -91,7 +91,7 @@ Partial Public Class 訂單價格利潤明細表
     End Sub
 
     ''' <summary>Lays out the 彙總 sheet: title, header row 3 and the three total rows 4 to 6.</summary>
-    Private Sub AA(ByVal myExcel As Excel.Application, ByVal xlSheet As Excel.Worksheet)
+    Private Sub 彙總表格式(ByVal myExcel As Excel.Application, ByVal xlSheet As Excel.Worksheet)
         xlSheet.Cells.Select()
         With myExcel.Selection.Font
             .Name = "微軟正黑體"
@@ -112,7 +112,7 @@ Partial Public Class 訂單價格利潤明細表
     End Sub
 
     ''' <summary>Lays out a data sheet: header row 3, data rows 4 to N1 + 4, columns A:AH.</summary>
-    Private Sub CC(ByVal myExcel As Excel.Application, ByVal xlSheet As Excel.Worksheet)
+    Private Sub 資料表格式(ByVal myExcel As Excel.Application, ByVal xlSheet As Excel.Worksheet)
         xlSheet.Cells.Select()
         With myExcel.Selection.Font
             .Name = "微軟正黑體"

@@ -19,7 +19,7 @@ Partial Public Class 訂單價格利潤明細表
         ' Worksheets.Add with no arguments inserts the new sheet before the active one and
         ' activates it. Each new sheet therefore becomes Sheets(1), which is why the sheet is
         ' named through Sheets(1). The final tab order is 彙總, LANDED BRANDED, FIRST COST.
-        xlSheet = NewMethod(xlBook)
+        xlSheet = 新增工作表(xlBook)
         xlApp.Sheets(1).Name = "FIRST COST"
         ''選擇它方便查看標題會有什麼名
         xlBook.Activate()
@@ -127,8 +127,8 @@ Partial Public Class 訂單價格利潤明細表
             N1 = Z2
         Next
 
-        CC(xlApp, xlSheet)
-        xlSheet = NewMethod(xlBook)
+        資料表格式(xlApp, xlSheet)
+        xlSheet = 新增工作表(xlBook)
         xlApp.Sheets(1).Name = "LANDED BRANDED"
         ''選擇它方便查看標題會有什麼名
         xlBook.Activate()
@@ -221,8 +221,8 @@ Partial Public Class 訂單價格利潤明細表
             N1 = Z1
         Next
 
-        CC(xlApp, xlSheet)
-        xlSheet = NewMethod(xlBook)
+        資料表格式(xlApp, xlSheet)
+        xlSheet = 新增工作表(xlBook)
         xlApp.Sheets(1).Name = "彙總"
         xlBook.Activate()
         xlSheet.Activate()
@@ -283,7 +283,7 @@ Partial Public Class 訂單價格利潤明細表
 
         xlSheet.Cells(7, 7) = TextBox37.Text
 
-        AA(xlApp, xlSheet)
+        彙總表格式(xlApp, xlSheet)
 
         ' Clearing the print area means the whole used range prints.
         xlSheet.PageSetup.PrintArea = ""
@@ -302,7 +302,7 @@ Partial Public Class 訂單價格利潤明細表
     ''' This returns the newly added sheet, which Excel places before the active sheet and makes
     ''' active.
     ''' </summary>
-    Private Shared Function NewMethod(xlBook As Excel.Workbook) As Excel.Worksheet
+    Private Shared Function 新增工作表(xlBook As Excel.Workbook) As Excel.Worksheet
         Return xlBook.Worksheets.Add()
     End Function
 

@@ -22,7 +22,7 @@ Partial Class 訂單價格利潤明細表
     Private ReadOnly ds As New DataSet '通用存放區
     Private ReadOnly ds1 As New DataSet '建立 訂單控制表 資料集
     Private ReadOnly ds2 As New DataSet '建立 訂單控制表 資料集
-    Private ReadOnly BB(3) As Boolean '宣告布林變數
+    Private ReadOnly 檢視模式(3) As Boolean '宣告布林變數
     Public 最終數 As Integer = 0 '計算最終資料筆數
 
     Public 資料數 As Integer = 0 '計算資料筆數

@@ -268,17 +268,17 @@ Partial Public Class 訂單價格利潤明細表
 
 
     ''' <summary>
-    ''' Exactly one of BB(0) to BB(2) is True and it picks the grid layout; the pressed button is
+    ''' Exactly one of 檢視模式(0) to 檢視模式(2) is True and it picks the grid layout; the pressed button is
     ''' disabled so it shows the current view.
     ''' </summary>
     Private Sub Button34_Click(sender As Object, e As EventArgs) Handles Button34.Click
         Button34.Enabled = False
         Button35.Enabled = True
         Button2.Enabled = True
-        BB(0) = True
-        BB(1) = False
-        BB(2) = False
-        BB(3) = False
+        檢視模式(0) = True
+        檢視模式(1) = False
+        檢視模式(2) = False
+        檢視模式(3) = False
         Set_grid()
         Set_grid3()
     End Sub
@@ -287,10 +287,10 @@ Partial Public Class 訂單價格利潤明細表
         Button34.Enabled = True
         Button35.Enabled = False
         Button2.Enabled = True
-        BB(0) = False
-        BB(1) = True
-        BB(2) = False
-        BB(3) = False
+        檢視模式(0) = False
+        檢視模式(1) = True
+        檢視模式(2) = False
+        檢視模式(3) = False
         Set_grid()
         Set_grid3()
     End Sub
@@ -299,10 +299,10 @@ Partial Public Class 訂單價格利潤明細表
         Button34.Enabled = True
         Button35.Enabled = True
         Button2.Enabled = False
-        BB(0) = False
-        BB(1) = False
-        BB(2) = True
-        BB(3) = False
+        檢視模式(0) = False
+        檢視模式(1) = False
+        檢視模式(2) = True
+        檢視模式(3) = False
         Set_grid()
         Set_grid3()
     End Sub

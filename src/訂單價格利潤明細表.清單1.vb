@@ -197,15 +197,15 @@ Partial Public Class 訂單價格利潤明細表
         清單1_dgv.Columns(35).DefaultCellStyle.ForeColor = Color.Red '未付
         清單1_dgv.Columns(38).DefaultCellStyle.ForeColor = Color.Red '採購發票金額
 
-        ' A view applies only when exactly one of BB(0), BB(1) and BB(2) is True and BB(3) is
+        ' A view applies only when exactly one of 檢視模式(0), 檢視模式(1) and 檢視模式(2) is True and 檢視模式(3) is
         ' False. Any other mix skips all three branches and leaves column visibility as it was.
-        ' BB(0) shows the quotation columns 13, 14, 16 to 22 and 25, and hides 26 to 41. BB(1)
+        ' 檢視模式(0) shows the quotation columns 13, 14, 16 to 22 and 25, and hides 26 to 41. 檢視模式(1)
         ' shows the purchasing columns 26 to 32 and 39, and hides the quotation set and the rest
-        ' of 33 to 41. BB(2) shows 33 to 41 and hides the quotation and purchasing sets. Each
+        ' of 33 to 41. 檢視模式(2) shows 33 to 41 and hides the quotation and purchasing sets. Each
         ' branch sets every column it touches, so calling this again for another view leaves no
         ' column from the earlier view showing. Columns 0 to 12 are never toggled, and 15, 23 and
         ' 24 stay hidden in every view.
-        If BB(0) = True And BB(1) = False And BB(2) = False And BB(3) = False Then
+        If 檢視模式(0) = True And 檢視模式(1) = False And 檢視模式(2) = False And 檢視模式(3) = False Then
             清單1_dgv.Columns(17).Visible = True
             清單1_dgv.Columns(18).Visible = True
             清單1_dgv.Columns(19).Visible = True
@@ -234,7 +234,7 @@ Partial Public Class 訂單價格利潤明細表
             清單1_dgv.Columns(40).Visible = False
             清單1_dgv.Columns(41).Visible = False
 
-        ElseIf BB(0) = False And BB(1) = True And BB(2) = False And BB(3) = False Then
+        ElseIf 檢視模式(0) = False And 檢視模式(1) = True And 檢視模式(2) = False And 檢視模式(3) = False Then
             清單1_dgv.Columns(17).Visible = False
             清單1_dgv.Columns(18).Visible = False
             清單1_dgv.Columns(19).Visible = False
@@ -263,7 +263,7 @@ Partial Public Class 訂單價格利潤明細表
             清單1_dgv.Columns(40).Visible = False
             清單1_dgv.Columns(41).Visible = False
 
-        ElseIf BB(0) = False And BB(1) = False And BB(2) = True And BB(3) = False Then
+        ElseIf 檢視模式(0) = False And 檢視模式(1) = False And 檢視模式(2) = True And 檢視模式(3) = False Then
             清單1_dgv.Columns(17).Visible = False
             清單1_dgv.Columns(18).Visible = False
             清單1_dgv.Columns(19).Visible = False

@@ -227,13 +227,13 @@ Partial Public Class 訂單價格利潤明細表
         清單2_dgv.Columns(38).DefaultCellStyle.ForeColor = Color.Red
 
         ' Each branch sets every group column to shown or hidden, so calling again with different
-        ' flags switches cleanly between groups. A group is picked only when exactly one of BB(0),
-        ' BB(1) and BB(2) is True and BB(3) is False. Any other mix matches no branch and leaves
+        ' flags switches cleanly between groups. A group is picked only when exactly one of 檢視模式(0),
+        ' 檢視模式(1) and 檢視模式(2) is True and 檢視模式(3) is False. Any other mix matches no branch and leaves
         ' visibility as it already was, including no flag set or two set. VB's And does not
         ' short-circuit, so all four elements are read even when the first test already fails.
         ' Column 39 appears in the second and third groups, and columns 40 and 41 only in the
         ' third. Columns 0-12 are never touched here.
-        If BB(0) = True And BB(1) = False And BB(2) = False And BB(3) = False Then
+        If 檢視模式(0) = True And 檢視模式(1) = False And 檢視模式(2) = False And 檢視模式(3) = False Then
             清單2_dgv.Columns(17).Visible = True
             清單2_dgv.Columns(18).Visible = True
             清單2_dgv.Columns(19).Visible = True
@@ -265,7 +265,7 @@ Partial Public Class 訂單價格利潤明細表
             清單2_dgv.Columns(40).Visible = False
             清單2_dgv.Columns(41).Visible = False
 
-        ElseIf BB(0) = False And BB(1) = True And BB(2) = False And BB(3) = False Then
+        ElseIf 檢視模式(0) = False And 檢視模式(1) = True And 檢視模式(2) = False And 檢視模式(3) = False Then
 
             清單2_dgv.Columns(17).Visible = False
             清單2_dgv.Columns(18).Visible = False
@@ -297,7 +297,7 @@ Partial Public Class 訂單價格利潤明細表
             清單2_dgv.Columns(40).Visible = False
             清單2_dgv.Columns(41).Visible = False
 
-        ElseIf BB(0) = False And BB(1) = False And BB(2) = True And BB(3) = False Then
+        ElseIf 檢視模式(0) = False And 檢視模式(1) = False And 檢視模式(2) = True And 檢視模式(3) = False Then
 
             清單2_dgv.Columns(17).Visible = False
             清單2_dgv.Columns(18).Visible = False

@@ -273,10 +273,10 @@ Partial Public Class 訂單價格利潤明細表
         ComboBox2.SelectedIndex = 0
 
 
-        BB(0) = True
-        BB(1) = False
-        BB(2) = False
-        BB(3) = False
+        檢視模式(0) = True
+        檢視模式(1) = False
+        檢視模式(2) = False
+        檢視模式(3) = False
 
         Button34.Enabled = False
         TextBox18.Visible = False
