@@ -225,7 +225,7 @@ Partial Class JALRORIA
         Me.ToolStripStatusLabel1 = New System.Windows.Forms.ToolStripStatusLabel()
         Me.ToolStripStatusLabel2 = New System.Windows.Forms.ToolStripStatusLabel()
         Me.ToolStripProgressBar1 = New System.Windows.Forms.ToolStripProgressBar()
-        '進度條 的範圍 0 到 10000, 與 MyModule1.進度條() 的上限相同
+        '進度條 的範圍 0 到 10000, 與 主畫面.進度條() 的上限相同
         Me.ToolStripProgressBar1.Maximum = 10000
         Me.StatusStrip1 = New System.Windows.Forms.StatusStrip()
         Me.StatusStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripStatusLabel1, Me.ToolStripStatusLabel2, Me.ToolStripProgressBar1})

@@ -16,13 +16,13 @@ Public Module 全域變數
     Public 部件清單修改 As Boolean
     Public 驗貨報告 As Object
     Public FTP實體位置 As String = My.Settings.FTP實體位置
-    ''' <summary>The attachment folder's address (FTP位置) split at "/": AA(1) is the folder; Target1 is its ftp:// URL.</summary>
-    Public AA As String() = Split(My.Settings.FTP位置, "/")
-    Public Target1 As String = "ftp://" & My.Settings.FTP位置 & "/"
+    ''' <summary>The attachment folder's address (FTP位置) split at "/": FTP位置段(1) is the folder; FTP網址 is its ftp:// URL.</summary>
+    Public FTP位置段 As String() = Split(My.Settings.FTP位置, "/")
+    Public FTP網址 As String = "ftp://" & My.Settings.FTP位置 & "/"
     Public FTP帳號 As String = My.Settings.FTP帳號
     Public FTP密碼 As String = My.Settings.FTP密碼
 
-    Public Class MyModule1
+    Public Class 主畫面
         ''' <summary>Advances JALRORIA's progress bar by one step of 10000 / 資料數, up to 10000.</summary>
         Public Shared Sub 進度條()
             Dim 平均數 As Integer = 10000 / 資料數

@@ -322,7 +322,7 @@ Partial Public Class 樣品單控制表
     Private Sub 新增準備4_1()
         For i = 0 To DataGridView2.Rows.Count - 1
             資料數 = DataGridView2.Rows.Count
-            MyModule1.進度條()
+            主畫面.進度條()
             If conn.State = ConnectionState.Closed Then
                 conn.ConnectionString = ConString
                 conn.Open()
@@ -339,7 +339,7 @@ Partial Public Class 樣品單控制表
     Private Sub 新增準備4_2()
         For i = 0 To DataGridView3.Rows.Count - 1
             資料數 = DataGridView3.Rows.Count
-            MyModule1.進度條()
+            主畫面.進度條()
             If conn.State = ConnectionState.Closed Then
                 conn.ConnectionString = ConString
                 conn.Open()
@@ -440,7 +440,7 @@ Partial Public Class 樣品單控制表
         Set_清單3()
         For i = 0 To DataGridView4.Rows.Count - 1
             資料數 = DataGridView4.Rows.Count
-            MyModule1.進度條()
+            主畫面.進度條()
             If conn.State = ConnectionState.Closed Then
                 conn.ConnectionString = ConString
                 conn.Open()

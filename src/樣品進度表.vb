@@ -47,7 +47,7 @@ Partial Public Class 樣品進度表
         樣品進度表資料.匯出(xlSheet, DataGridView1, "樣品進度表 " & 用途)
         樣品進度表資料.貼圖(DataGridView1, PictureBox2, Sub(row)
                                                          N3 = row
-                                                         BB(xlApp, xlSheet)
+                                                         貼上圖片(xlApp, xlSheet)
                                                      End Sub)
     End Sub
 End Class

@@ -11,7 +11,7 @@ Partial Public Class 樣品進度表
         '''''''''導入A類料'''''''''
         For 行 = 0 To DataGridView1.Rows.Count - 1
             全域變數.資料數 = DataGridView1.Rows.Count
-            全域變數.MyModule1.進度條()
+            全域變數.主畫面.進度條()
             ' Cleared first so a rerun does not keep the previous list. Without this, a row that
             ' no longer has any match would keep its old text, and the append branch would add
             ' onto stale content.

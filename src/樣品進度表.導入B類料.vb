@@ -14,7 +14,7 @@ Partial Public Class 樣品進度表
         For AB = 0 To DataGridView1.Rows.Count - 1
 
             全域變數.資料數 = DataGridView1.Rows.Count
-            全域變數.MyModule1.進度條()
+            全域變數.主畫面.進度條()
             ' LINING is cleared first so a sample row with no matching materials ends up empty
             ' instead of keeping text from an earlier run.
             DataGridView1.Rows(AB).Cells("LINING").Value = ""

@@ -11,7 +11,7 @@ Partial Public Class 樣品進度表
         ' of the two row counts.
         For i = 0 To DataGridView1.Rows.Count - 1 '1 BOM的行數開始
             全域變數.資料數 = DataGridView1.Rows.Count
-            全域變數.MyModule1.進度條()
+            全域變數.主畫面.進度條()
             ' Clearing first means a row with no matching 流水號 ends with an empty BUCKLE instead of
             ' keeping text from an earlier run.
             DataGridView1.Rows(i).Cells("BUCKLE").Value = ""

@@ -15,7 +15,7 @@ Partial Public Class 樣品進度表
 
             ' 資料數 is assigned just before this call on every pass, and the row count it holds does
             ' not change inside the loop.
-            MyModule1.進度條()
+            主畫面.進度條()
 
             ' Cleared first so that a sample with no matching material rows, or whose only matches
             ' have all four fields empty, shows no text left from an earlier run.

@@ -13,7 +13,7 @@ Partial Public Class 樣品進度表
             資料數 = DataGridView1.Rows.Count
             ' 資料數 is reassigned from the current row count on every pass, just before 進度條() is
             ' called for that row.
-            MyModule1.進度條()
+            主畫面.進度條()
             'BOTTOM
             DataGridView1.Rows(i).Cells("BOTTOM").Value = ""
             ' Numbering restarts at 1 for each sample. While j is 1 the next match overwrites

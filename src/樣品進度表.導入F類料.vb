@@ -15,7 +15,7 @@ Partial Public Class 樣品進度表
             資料數 = DataGridView1.Rows.Count
             ' 資料數 is set to the row count just before this call, once per row and before that
             ' row's work. The bar therefore moves by rows of DataGridView1, not by entries.
-            MyModule1.進度條()
+            主畫面.進度條()
             ' The first matching entry overwrites this cell anyway. The clear only matters for
             ' rows with no match (or only all-empty matches), which would otherwise keep text from
             ' an earlier pass.

@@ -8,7 +8,7 @@ Partial Public Class 樣品進度表
     Dim xlSheet As Excel.Worksheet
     Friend WithEvents PictureBox2 As System.Windows.Forms.PictureBox
 
-    Private Sub BB(ByVal myExcel As Excel.Application, ByVal xlSheet As Excel.Worksheet)
+    Private Sub 貼上圖片(ByVal myExcel As Excel.Application, ByVal xlSheet As Excel.Worksheet)
         Clipboard.SetDataObject(Me.PictureBox2.Image)
         xlSheet.Cells(1, 1).Select()
         Thread.Sleep(100)

@@ -15,8 +15,8 @@ Partial Public Class 樣品進度表_英文版_
     Dim xlBook As Excel.Workbook
     ''' <summary>The purpose (狀態) whose sample lines are shown, set by the menu item that opens the form.</summary>
     Public 用途 As String = ""
-    ''' <summary>The last row of the exported table, which AA lays out.</summary>
-    Dim FFGG As Integer
+    ''' <summary>The last row of the exported table, which 表格格式 lays out.</summary>
+    Dim 最後一列 As Integer
 
     Public Sub New()
         PictureBox2 = New PictureBox
@@ -39,18 +39,18 @@ Partial Public Class 樣品進度表_英文版_
         導入F類料()
     End Sub
 
-    ''' <summary>Writes the table to Excel, lays it out with AA and pastes each row's style picture at column C.</summary>
+    ''' <summary>Writes the table to Excel, lays it out with 表格格式 and pastes each row's style picture at column C.</summary>
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         xlApp = CreateObject("Excel.Application")
         xlBook = xlApp.Workbooks.Add()
         xlApp.Visible = True
         xlSheet = xlBook.Worksheets(1)
         xlSheet.Activate()
-        FFGG = 樣品進度表資料.匯出(xlSheet, DataGridView1, "SAMPLE PROGRESS " & 用途)
-        AA(xlApp, xlSheet)
+        最後一列 = 樣品進度表資料.匯出(xlSheet, DataGridView1, "SAMPLE PROGRESS " & 用途)
+        表格格式(xlApp, xlSheet)
         樣品進度表資料.貼圖(DataGridView1, PictureBox2, Sub(row)
                                                          N3 = row
-                                                         BB(xlApp, xlSheet)
+                                                         貼上圖片(xlApp, xlSheet)
                                                      End Sub)
     End Sub
 End Class

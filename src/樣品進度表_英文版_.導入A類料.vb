@@ -4,7 +4,7 @@ Partial Public Class 樣品進度表_英文版_
     Private Sub 導入A類料()
         For R = 0 To DataGridView1.Rows.Count - 1 Step 1 '總問題數量
             全域變數.資料數 = DataGridView1.Rows.Count
-            全域變數.MyModule1.進度條()
+            全域變數.主畫面.進度條()
             ' Clearing first means a row with no match in DataGridView3 ends up blank instead of
             ' keeping text from an earlier run. The first match then overwrites this cell, and
             ' later matches append to it.

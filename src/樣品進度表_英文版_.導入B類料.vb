@@ -14,7 +14,7 @@ Partial Public Class 樣品進度表_英文版_
         For i = 0 To DataGridView1.Rows.Count - 1
             資料數 = DataGridView1.Rows.Count
             ' 資料數 is set to the row count just before 進度條 is called, once for each sample row.
-            MyModule1.進度條()
+            主畫面.進度條()
             ' Clearing first means a sample with no matching part ends with an empty cell instead
             ' of keeping text from an earlier run.
             DataGridView1.Rows(i).Cells("LINING").Value = ""

@@ -15,7 +15,7 @@ Partial Public Class 樣品進度表_英文版_
             資料數 = DataGridView1.Rows.Count
             ' Called once per DataGridView1 row, after 資料數 is set to that grid's row count, which
             ' is the same value on every pass.
-            MyModule1.進度條()
+            主畫面.進度條()
             '導入c類料到主程式
             Me.DataGridView1.Rows(x).Cells("BUCKLE").Value = ""
             ' b is the number of the next line and also picks the path: overwrite while it is 1,

@@ -12,7 +12,7 @@ Partial Public Class 樣品進度表_英文版_
         ' With no rows in DataGridView1 the loop is skipped and only the reset at the end runs.
         For b = 0 To DataGridView1.Rows.Count - 1
             資料數 = DataGridView1.Rows.Count
-            Call 全域變數.MyModule1.進度條()
+            Call 全域變數.主畫面.進度條()
             ' Clearing first means a sample with no matching rows ends with an empty cell rather
             ' than text from an earlier run. The first match then overwrites this value instead of
             ' appending to it.

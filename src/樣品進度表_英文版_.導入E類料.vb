@@ -11,7 +11,7 @@ Partial Public Class 樣品進度表_英文版_
             資料數 = DataGridView1.Rows.Count
             ' Progress is stepped once per sample row, before that row is processed. 資料數 is set to
             ' the row count just before each call.
-            MyModule1.進度條()
+            主畫面.進度條()
             ' Clearing first means a sample row with no matching part ends up empty instead of
             ' keeping text from an earlier run. The first-part branch would overwrite it anyway,
             ' but only when some part matches.

@@ -15,7 +15,7 @@ Partial Public Class 樣品進度表_英文版_
         ' grows with the product of the two row counts.
         For INDEX1 = 0 To DataGridView1.Rows.Count - 1
             全域變數.資料數 = DataGridView1.Rows.Count
-            全域變數.MyModule1.進度條()
+            全域變數.主畫面.進度條()
             ' This clears the cell first so that a row with no matching 流水號 ends up empty. Without
             ' it, such a row would keep text from an earlier run, because only matching rows ever
             ' assign to OTHER.

@@ -8,7 +8,7 @@ Partial Class 樣品進度表_英文版_
     ''' of myExcel. Selecting a range on an inactive sheet raises an error. Sheet-wide settings come
     ''' first and narrower ranges follow, so each later step overrides the earlier ones.
     ''' </summary>
-    Private Sub AA(ByVal myExcel As Microsoft.Office.Interop.Excel.Application, ByVal xlSheet As Microsoft.Office.Interop.Excel.Worksheet)
+    Private Sub 表格格式(ByVal myExcel As Microsoft.Office.Interop.Excel.Application, ByVal xlSheet As Microsoft.Office.Interop.Excel.Worksheet)
 
         ' Sets 12-point text across the whole sheet. Row 1 keeps this, because only rows 3 onward
         ' are changed later.
@@ -26,9 +26,9 @@ Partial Class 樣品進度表_英文版_
             .TintAndShade = 0
             .ThemeFont = Excel.XlThemeFont.xlThemeFontNone
         End With
-        ' The range address is built as text, so FFGG must produce a row number. Otherwise the
+        ' The range address is built as text, so 最後一列 must produce a row number. Otherwise the
         ' address is invalid and the call fails.
-        xlSheet.Rows("4:" & FFGG).Select
+        xlSheet.Rows("4:" & 最後一列).Select
         With myExcel.Selection.Font
             .Name = "微軟正黑體"
             .Size = 8
@@ -60,8 +60,8 @@ Partial Class 樣品進度表_英文版_
             .MergeCells = False
         End With
         ' Column settings cover every row of the column, including rows 1–3. Because they come
-        ' after the row settings, the centring overrides the justified alignment for columns A, B,
-        ' D, E, F, G, N and O. C, H–M, P and Q stay justified in rows 4 to FFGG.
+        ' after the row settings, the centring overrides the General alignment for columns A, B,
+        ' D, E, F, G, N and O. C, H–M, P and Q keep General alignment in rows 4 to 最後一列.
         xlSheet.Columns("A:A").Select
         myExcel.Selection.ColumnWidth = 3
         With myExcel.Selection
@@ -172,7 +172,7 @@ Partial Class 樣品進度表_英文版_
         myExcel.Selection.ColumnWidth = 27
         xlSheet.Rows("2:2").Select
         myExcel.Selection.RowHeight = 5
-        ' Row 3 gets the same 8-point font as rows 4 to FFGG but no wrapping or justification. Any
+        ' Row 3 gets the same 8-point font as rows 4 to 最後一列 but no wrapping or alignment. Any
         ' centring comes only from the column settings above.
         xlSheet.Rows("3:3").Select
         myExcel.Selection.RowHeight = 35

@@ -10,7 +10,7 @@ Partial Public Class 樣品進度表_英文版_
     Dim N3 As Integer
     Dim xlSheet As Excel.Worksheet
 
-    Private Sub BB(ByVal myExcel As Excel.Application, ByVal xlSheet As Excel.Worksheet)
+    Private Sub 貼上圖片(ByVal myExcel As Excel.Application, ByVal xlSheet As Excel.Worksheet)
         '將圖片拷貝到剪貼板裡
         Clipboard.SetDataObject(PictureBox2.Image)
         '將圖片從剪貼板裡黏貼到excel工作表中

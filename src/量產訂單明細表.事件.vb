@@ -113,7 +113,7 @@ Partial Public Class 量產訂單明細表
         Dim i As Integer
         For i = 0 To DataGridView3.Rows.Count - 1
             資料數 = DataGridView3.Rows.Count
-            MyModule1.進度條()
+            主畫面.進度條()
             If conn.State = ConnectionState.Closed Then
                 conn.ConnectionString = ConString
                 conn.Open()
@@ -147,7 +147,7 @@ Partial Public Class 量產訂單明細表
 
         For j = 0 To DataGridView1.Rows.Count - 1
             資料數 = DataGridView1.Rows.Count
-            MyModule1.進度條()
+            主畫面.進度條()
             If conn.State = ConnectionState.Closed Then
                 conn.ConnectionString = ConString
                 conn.Open()
@@ -337,7 +337,7 @@ Partial Public Class 量產訂單明細表
         ' BULK takes only a literal path, so it is built into the string with single quotes
         ' doubled. The path is opened by the SQL Server process, so it must be reachable from the
         ' server.
-        SQL1 = "INSERT INTO 訂單附件資料 (訂單流水號, 附件數, 圖片) SELECT @OrderNo, @AttachNo, BULKCOLUMN FROM OPENROWSET ( BULK '" & Replace(FTP實體位置 & AA(1) & "\" & TextBox4.Text, "'", "''") & "', SINGLE_BLOB) AS EMPLOYEEPICTURE"
+        SQL1 = "INSERT INTO 訂單附件資料 (訂單流水號, 附件數, 圖片) SELECT @OrderNo, @AttachNo, BULKCOLUMN FROM OPENROWSET ( BULK '" & Replace(FTP實體位置 & FTP位置段(1) & "\" & TextBox4.Text, "'", "''") & "', SINGLE_BLOB) AS EMPLOYEEPICTURE"
         cmd.Connection = conn
         cmd.CommandText = SQL1
         cmd.Parameters.Clear()
@@ -347,7 +347,7 @@ Partial Public Class 量產訂單明細表
         cmd.Parameters.Clear()
         conn.Close()
         '刪除FTP檔案
-        Dim ftpRequest1 As FtpWebRequest = WebRequest.Create(New System.Uri(Target1 & TextBox4.Text))
+        Dim ftpRequest1 As FtpWebRequest = WebRequest.Create(New System.Uri(FTP網址 & TextBox4.Text))
         Dim ftpResponse As FtpWebResponse
         Dim credentials1 As New NetworkCredential(FTP帳號, FTP密碼)
 

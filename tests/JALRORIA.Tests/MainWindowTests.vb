@@ -22,11 +22,11 @@ Public Class MainWindowTests
         全域變數.最終數 = 0
         全域變數.資料數 = 6
         For i = 1 To 5
-            全域變數.MyModule1.進度條()
+            全域變數.主畫面.進度條()
         Next
         Dim bar = Global.JALRORIA.My.MyProject.Forms.JALRORIA.ToolStripProgressBar1
         Assert.Equal(8335, bar.Value)
-        全域變數.MyModule1.進度條()
+        全域變數.主畫面.進度條()
         Assert.Equal(10000, bar.Value)
         Assert.Equal(bar.Maximum, bar.Value)
     End Sub

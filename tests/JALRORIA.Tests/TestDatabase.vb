@@ -11,8 +11,8 @@ Public Module TestDatabase
     Private Function Point() As Boolean
         Global.JALRORIA.My.MySettings.Default("ConString") = "Data Source=127.0.0.1," & Environment.GetEnvironmentVariable("JALRORIA_SQL_PORT") & ";Initial Catalog=JALRORIA;User ID=sa;Password=sa"
         全域變數.FTP實體位置 = Environment.GetEnvironmentVariable("JALRORIA_FTP_ROOT") & "/"
-        全域變數.AA = {"127.0.0.1", "attachments"}
-        全域變數.Target1 = "ftp://127.0.0.1:" & Environment.GetEnvironmentVariable("JALRORIA_FTP_PORT") & "/attachments/"
+        全域變數.FTP位置段 = {"127.0.0.1", "attachments"}
+        全域變數.FTP網址 = "ftp://127.0.0.1:" & Environment.GetEnvironmentVariable("JALRORIA_FTP_PORT") & "/attachments/"
         全域變數.FTP帳號 = "anonymous"
         全域變數.FTP密碼 = ""
         Return True
